@@ -115,13 +115,13 @@ Public Class cHttpVersionsKontrolle
                 If System.IO.File.Exists(pVersionsDatei) Then
                     ' All four values come from the [System] section and default to an empty
                     ' string when a key is absent.
-                    pProduktName = tool.INI_Read("System", "CompanyName", "", pVersionsDatei)
-                    pVersionsStandOnline = tool.INI_Read("System", "Version", "", pVersionsDatei)
-                    pOnlineSetupDatei = tool.INI_Read("System", "Setup", "", pVersionsDatei)
-                    pMeldungsText = tool.INI_Read("System", "Comment", "", pVersionsDatei)
+                    pProduktName = Utility.INI_Read("System", "CompanyName", "", pVersionsDatei)
+                    pVersionsStandOnline = Utility.INI_Read("System", "Version", "", pVersionsDatei)
+                    pOnlineSetupDatei = Utility.INI_Read("System", "Setup", "", pVersionsDatei)
+                    pMeldungsText = Utility.INI_Read("System", "Comment", "", pVersionsDatei)
                     ' Only a positive comparison result counts as a newer online version; zero or
                     ' negative means no update.
-                    Dim currentResult As Int32 = tool.VersionenVergleich(pVersionsStandLokal, VersionsStandOnline)
+                    Dim currentResult As Int32 = Utility.VersionenVergleich(pVersionsStandLokal, VersionsStandOnline)
                     If currentResult > 0 Then
                         '   Ist eine neue Version vorhanden:
                         Return True
@@ -197,16 +197,16 @@ Public Class HttpTools
                 Dim myResult As String = reader.ReadToEnd
                 Return myResult.Trim
             Catch eweb As System.Net.WebException
-                ' Errors are not thrown; they are returned as text passed through tool.Crypt,
+                ' Errors are not thrown; they are returned as text passed through Utility.CryptNew,
                 ' while a successful reply is returned as plain trimmed text.
-                Return tool.Crypt("Fehler beim Verbindungsaufbau:" & eweb.Message)
+                Return Utility.CryptNew("Fehler beim Verbindungsaufbau:" & eweb.Message)
             Catch ehttp As System.Net.HttpListenerException
-                Return tool.Crypt("Fehler beim Verbindungsaufbau:" & ehttp.Message)
+                Return Utility.CryptNew("Fehler beim Verbindungsaufbau:" & ehttp.Message)
             Catch ep As System.Net.ProtocolViolationException
-                Return tool.Crypt("Fehler beim Verbindungsaufbau:" & ep.Message)
+                Return Utility.CryptNew("Fehler beim Verbindungsaufbau:" & ep.Message)
             Catch ex As Exception
                 '   Fehler beim erstellen des Webrequests:
-                Return tool.Crypt("Fehler beim Verbindungsaufbau:" & ex.Message)
+                Return Utility.CryptNew("Fehler beim Verbindungsaufbau:" & ex.Message)
             Finally
                 GC.Collect()
             End Try
