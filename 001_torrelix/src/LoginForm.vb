@@ -212,7 +212,7 @@ Public Class LoginForm
 
     Private Function IstMainFormGeladen() As Boolean
 
-        For Each form In ApplicationHost.AppContainer.App.OpenForms
+        For Each form In My.Application.OpenForms
 
             If form.Name.Equals("MainForm") Then
                 Return True

@@ -1,5 +1,5 @@
 Imports torrelix
-Namespace Global.AppStartup
+Namespace My
 
     Partial Friend Class MyApplication
         Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
