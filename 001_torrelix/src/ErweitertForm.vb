@@ -212,11 +212,10 @@ Public Class ErweitertForm
         If cmbTextbausteine.Items.Count <> 0 Then
 
             Dim ant As New Textbaustein(_ini.XmlPath, _ini.LogPfad)
-            ' Combo entries hold a display name padded with 150 spaces, then a bracketed key.
-            ' Split("[")(1) passes everything after the first "[", so "Gruss" + 150 spaces +
-            ' "[12]" yields "12]". A display name containing "[" would make this pick the wrong
-            ' part.
-            txtTextbausteine.Text = ant.Text(cmbTextbausteine.SelectedItem.Split("[")(1))
+            ' Combo entries hold a display name padded with 150 spaces, then "|" and the ID, as
+            ' Textbaustein.Liste gives them. Split("|")(1) passes the ID, so "Gruss" + 150 spaces +
+            ' "|12" yields "12".
+            txtTextbausteine.Text = ant.Text(cmbTextbausteine.SelectedItem.Split("|")(1))
         Else
             'falls keine Textbausteine vorhanden sind
             txtTextbausteine.Clear()
@@ -285,7 +284,7 @@ Public Class ErweitertForm
         Dim ant As New Textbaustein(_ini.XmlPath, _ini.LogPfad)
         ' The key is taken as in Textbausteinladen. On failure the error is logged and the save
         ' button stays enabled, so saving can be retried.
-        If ant.Aendern(txtTextbausteine.Text, cmbTextbausteine.SelectedItem.Split("[")(1)) Then
+        If ant.Aendern(txtTextbausteine.Text, cmbTextbausteine.SelectedItem.Split("|")(1)) Then
             'Das keine speicherungsbedarf mehr vorhanden ist
             btTBSpeichern.Enabled = False
         Else
@@ -308,7 +307,7 @@ Public Class ErweitertForm
             LadeTextbausteine()
             cmbTextbausteine.SelectedItem = ant.baustein
             For Each value In cmbTextbausteine.Items
-                If value Like ant.baustein & New String(CChar(" "), 150) & "[*]" Then
+                If value Like ant.baustein & New String(CChar(" "), 150) & "|*" Then
                     cmbTextbausteine.SelectedItem = value
                 End If
             Next
@@ -327,7 +326,7 @@ Public Class ErweitertForm
         ' Textbausteinladen relies on.
         If MessageBox.Show("Soll der Textbaustein " & cmbTextbausteine.SelectedItem.Split(New String(CChar(" "), 150))(0) & " gelöscht werden?", cmbTextbausteine.SelectedItem.Split(New String(CChar(" "), 150))(0) & "Textbaustein löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
             Dim tb As New Textbaustein(_ini.XmlPath, _ini.LogPfad)
-            If Not tb.Loeschen(cmbTextbausteine.SelectedItem.Split("[")(1)) Then
+            If Not tb.Loeschen(cmbTextbausteine.SelectedItem.Split("|")(1)) Then
                 MessageBox.Show("Löschen war nicht erfolgreich." & vbNewLine & "Prüfen der XML Datei und Log notwendig.", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
             ' The list is reloaded even after a failed delete so it matches the stored file.

@@ -161,12 +161,15 @@ Public Class IniSettings
             Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad) & "sms-ware.db2"
         End Get
     End Property
+    ''' <summary>
+    ''' The log folder "log\" in the data folder, ending with a backslash.
+    ''' </summary>
     Public ReadOnly Property LogPfad() As String
         Get
             If Not VerzeicnisPfad.EndsWith("\") Then
                 VerzeicnisPfad &= "\"
             End If
-            Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad) & "Torrelix.log"
+            Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad) & "log\"
         End Get
     End Property
     Public ReadOnly Property XmlPath() As String

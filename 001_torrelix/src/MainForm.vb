@@ -453,11 +453,10 @@ Public Class MainForm
         If e.KeyCode = Keys.Enter Then
             Dim sp As Integer = txtNachricht.SelectionStart
 
-            txtNachricht.Text = txtNachricht.Text.Insert(sp, "%" & tscbVariablen.SelectedItem & "%")
+            ' The items already hold their percent signs, e.g. "%FIRMA%", inserted as they are.
+            txtNachricht.Text = txtNachricht.Text.Insert(sp, tscbVariablen.SelectedItem)
 
-            ' The extra 2 accounts for the two percent signs added around the item. For "%FIRMA%"
-            ' (7 characters) the caret lands at sp + 9.
-            txtNachricht.SelectionStart = sp + tscbVariablen.SelectedItem.ToString.Length + 2
+            txtNachricht.SelectionStart = sp + tscbVariablen.SelectedItem.ToString.Length
 
             cmsNachricht.Close()
         End If
@@ -532,7 +531,7 @@ Public Class MainForm
             Dim sp As Integer = txtNachricht.SelectionStart
 
             Dim tb As New Textbaustein(KEY.XmlPath, KEY.LogPfad)
-            Dim str As String = tb.Text(tscbTextbausteine.SelectedItem.Item("Text")(1))
+            Dim str As String = tb.Text(tscbTextbausteine.SelectedItem.Split("|")(1))
 
             txtNachricht.Text = txtNachricht.Text.Insert(sp, str)
             ' The caret is placed directly after the inserted text block.
@@ -728,9 +727,9 @@ Public Class MainForm
     End Sub
 
     'Datenersetzung
-    Private Function NachrichtBelegen(ByVal nname As String, ByVal vname As String, ByVal anrede As String, ByVal firma As String, ByVal rufnummer As String) As String
+    Private Function NachrichtBelegen(ByVal firma As String, ByVal anrede As String, ByVal vname As String, ByVal nname As String, ByVal rufnummer As String) As String
 
-        Return txtNachricht.Text.Replace("%VORNAME%", vname).Replace("%NACHNAME%", nname).Replace("%ANREDE%", anrede).Replace("%FIRMA%", firma).Replace("%RUFNUMMER%", rufnummer)
+        Return txtNachricht.Text.Replace("%VORNAME%", vname).Replace("%NACHNAME%", nname).Replace("%ANREDE%", anrede).Replace("%FIRMA%", firma).Replace("%RUFNUMMER%", rufnummer).Replace("%HEUTE%", Date.Today.ToShortDateString)
 
     End Function
 
@@ -816,11 +815,11 @@ Public Class MainForm
 
         If partieren.StartsWith("0172") Then
 
-            partieren = partieren.Replace("0172", "+4917")
+            partieren = "+49" & partieren.Substring(1)
 
         ElseIf partieren.StartsWith("017") Then
 
-            partieren = partieren.Replace("017", "+4917")
+            partieren = "+49" & partieren.Substring(1)
 
         End If
 
@@ -853,7 +852,7 @@ Public Class MainForm
         End If
 
 ok:
-        If Not clean.StartsWith("0") Then
+        If Not clean.StartsWith("0") AndAlso Not clean.StartsWith("+4917") Then
             receptNumberOut = String.Empty
         Else
             receptNumberOut = clean
