@@ -19,7 +19,8 @@ Public Module TestHelfer
     ''' </summary>
     Public Function MitDialogen(ByVal Ausloeser As Action, ByVal ParamArray Schritte As Action(Of Form)()) As List(Of String)
         Dim gesehen As New List(Of String)
-        Dim erledigt As New HashSet(Of Form)
+        ' Windows already open are not this call's.
+        Dim erledigt As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim naechster As Integer = 0
         Dim uhren As New List(Of Timer)
         Dim wachen As Action = Nothing

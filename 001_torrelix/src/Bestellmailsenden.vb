@@ -191,11 +191,13 @@ Partial Public Class Bestellmailsenden
                 'Mail versenden
                 Select Case Mailtyp
                     Case MailKind.BSC
+                        ' The internal order mail goes to the order address of the served SMTP
+                        ' settings, which also sends it.
                         If Not SendMail(GetMailinhalt(Mailtyp, TemplatePart.Betreff),
                                         GetMailinhalt(Mailtyp, TemplatePart.HTML),
                                         GetMailinhalt(Mailtyp, TemplatePart.Text),
                                         SmtpAbsender,
-                                        "Beispiel GmbH",
+                                        SmtpAbsender,
                                         Attachments) Then
                             MessageBox.Show("Die Mail konnte nicht gesendet werden", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Return False

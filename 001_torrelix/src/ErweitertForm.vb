@@ -303,9 +303,9 @@ Public Class ErweitertForm
 
         If ant.ShowDialog = DialogResult.OK Then
 
-            ' The list is reloaded first so the new entry exists before it is selected.
+            ' The list is reloaded first so the new entry exists before it is selected. The entries
+            ' carry the padding and the ID, so the entry is found by pattern.
             LadeTextbausteine()
-            cmbTextbausteine.SelectedItem = ant.baustein
             For Each value In cmbTextbausteine.Items
                 If value Like ant.baustein & New String(CChar(" "), 150) & "|*" Then
                     cmbTextbausteine.SelectedItem = value

@@ -16,7 +16,9 @@ Public Class LogoLaden
     ' An empty result fails this check, so the embedded bitmap is returned instead.
     If System.IO.File.Exists(tmp) Then
       Dim h As Integer() = HoleSize(tmp)
-      Return Image.FromFile(tmp)
+      ' Read through a managed stream, which also finds the file where only the runtime maps the
+      ' path's backslashes.
+      Return Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(tmp)))
     Else
       Return Global.Resources.ResourceStrings.BitmapResource8
     End If

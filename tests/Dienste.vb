@@ -1,0 +1,111 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+''' <summary>A small SMTP sink on 127.0.0.1 that keeps every message it receives.</summary>
+Public Class SmtpSenke
+    Implements IDisposable
+
+    Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 25)
+    Public ReadOnly Nachrichten As New List(Of String)
+
+    Public Sub New()
+        _listener.Start()
+        Dim t As New Thread(AddressOf Annehmen) With {.IsBackground = True}
+        t.Start()
+    End Sub
+
+    Private Sub Annehmen()
+        Try
+            Do
+                Using client As TcpClient = _listener.AcceptTcpClient()
+                    Dim strom As NetworkStream = client.GetStream()
+                    Dim leser As New StreamReader(strom)
+                    Dim schreiber As New StreamWriter(strom) With {.AutoFlush = True, .NewLine = vbCrLf}
+                    schreiber.WriteLine("220 localhost")
+                    Do
+                        Dim zeile As String = leser.ReadLine()
+                        If zeile Is Nothing Then Exit Do
+                        Dim befehl As String = zeile.ToUpperInvariant
+                        If befehl.StartsWith("EHLO") Then
+                            schreiber.WriteLine("250 localhost")
+                        ElseIf befehl.StartsWith("DATA") Then
+                            schreiber.WriteLine("354 weiter")
+                            Dim text As New Text.StringBuilder
+                            Do
+                                zeile = leser.ReadLine()
+                                If zeile Is Nothing OrElse zeile = "." Then Exit Do
+                                text.AppendLine(zeile)
+                            Loop
+                            SyncLock Nachrichten
+                                Nachrichten.Add(text.ToString)
+                            End SyncLock
+                            schreiber.WriteLine("250 ok")
+                        ElseIf befehl.StartsWith("QUIT") Then
+                            schreiber.WriteLine("221 bye")
+                            Exit Do
+                        Else
+                            schreiber.WriteLine("250 ok")
+                        End If
+                    Loop
+                End Using
+            Loop
+        Catch ex As Exception
+            ' The listener was stopped.
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _listener.Stop()
+    End Sub
+End Class
+
+''' <summary>
+''' Serves the files of one folder on 127.0.0.1, also as the HTTP proxy for any host, so that a
+''' fixed service address in the program reaches this folder when WebRequest.DefaultWebProxy points here.
+''' </summary>
+Public Class DateiServer
+    Implements IDisposable
+
+    Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 0)
+    Private ReadOnly _ordner As String
+
+    Public Sub New(ByVal Ordner As String)
+        _ordner = Ordner
+        _listener.Start()
+        Dim t As New Thread(AddressOf Annehmen) With {.IsBackground = True}
+        t.Start()
+    End Sub
+
+    Public ReadOnly Property Adresse As String
+        Get
+            Return "http://127.0.0.1:" & CType(_listener.LocalEndpoint, IPEndPoint).Port & "/"
+        End Get
+    End Property
+
+    Private Sub Annehmen()
+        Try
+            Do
+                Using client As TcpClient = _listener.AcceptTcpClient()
+                    Dim strom As NetworkStream = client.GetStream()
+                    Dim leser As New StreamReader(strom)
+                    Dim anfrage As String = leser.ReadLine()
+                    Do While leser.ReadLine() <> ""
+                    Loop
+                    Dim name As String = Path.GetFileName(New Uri(New Uri("http://localhost/"), anfrage.Split(" "c)(1)).AbsolutePath)
+                    Dim datei As String = Path.Combine(_ordner, name)
+                    Dim inhalt As Byte() = If(File.Exists(datei), File.ReadAllBytes(datei), New Byte() {})
+                    Dim kopf As Byte() = Text.Encoding.ASCII.GetBytes(If(File.Exists(datei), "HTTP/1.0 200 OK", "HTTP/1.0 404 Not Found") & vbCrLf & "Content-Length: " & inhalt.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                    strom.Write(kopf, 0, kopf.Length)
+                    strom.Write(inhalt, 0, inhalt.Length)
+                End Using
+            Loop
+        Catch ex As Exception
+            ' The listener was stopped.
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _listener.Stop()
+    End Sub
+End Class
