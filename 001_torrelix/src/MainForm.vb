@@ -813,11 +813,8 @@ Public Class MainForm
 
         Dim checker As String = "+0123456789"
 
-        If partieren.StartsWith("0172") Then
-
-            partieren = "+49" & partieren.Substring(1)
-
-        ElseIf partieren.StartsWith("017") Then
+        ' A German 017x mobile number gets the country code in place of its leading 0.
+        If partieren.StartsWith("017") Then
 
             partieren = "+49" & partieren.Substring(1)
 

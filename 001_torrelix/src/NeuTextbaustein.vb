@@ -26,13 +26,14 @@ Public Class NeuTextbaustein
     End Sub
 
     Private Sub btSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSpeichern.Click
-        If txtName.Text.Trim = String.Empty Then
+        Dim name As String = txtName.Text.Trim
+        If name = String.Empty Then
             txtName.Focus()
             Exit Sub
         End If
         Dim tb As New Textbaustein(_xml, _log)
-        If tb.Neu(txtName.Text.Trim) Then
-            _baustein = txtName.Text.Trim
+        If tb.Neu(name) Then
+            _baustein = name
             Me.DialogResult = DialogResult.OK
             Me.Close()
         End If

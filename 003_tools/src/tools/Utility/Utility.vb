@@ -38,12 +38,12 @@ Namespace tools
             Dim zeilen As New List(Of String)
             If File.Exists(Datei) Then zeilen.AddRange(File.ReadAllLines(Datei))
             Dim neu As String = Key & "=" & Value
-            Dim von As Integer = SectionStart(zeilen.ToArray, Section)
+            Dim von As Integer = SectionStart(zeilen, Section)
             If von < 0 Then
                 zeilen.Add("[" & Section & "]")
                 zeilen.Add(neu)
             Else
-                Dim i As Integer = KeyZeile(zeilen.ToArray, von, Key)
+                Dim i As Integer = KeyZeile(zeilen, von, Key)
                 If i >= 0 Then
                     zeilen(i) = neu
                 Else
@@ -65,16 +65,16 @@ Namespace tools
         End Function
 
         ''' <summary>Index of the [section] line, or -1.</summary>
-        Private Function SectionStart(ByVal Zeilen As String(), ByVal Section As String) As Integer
-            For i As Integer = 0 To Zeilen.Length - 1
+        Private Function SectionStart(ByVal Zeilen As IList(Of String), ByVal Section As String) As Integer
+            For i As Integer = 0 To Zeilen.Count - 1
                 If IstSection(Zeilen(i)) AndAlso String.Equals(Zeilen(i).Trim.Trim("["c, "]"c).Trim, Section, StringComparison.OrdinalIgnoreCase) Then Return i
             Next
             Return -1
         End Function
 
         ''' <summary>Index of the key's line within the section starting at Von, or -1.</summary>
-        Private Function KeyZeile(ByVal Zeilen As String(), ByVal Von As Integer, ByVal Key As String) As Integer
-            For i As Integer = Von + 1 To Zeilen.Length - 1
+        Private Function KeyZeile(ByVal Zeilen As IList(Of String), ByVal Von As Integer, ByVal Key As String) As Integer
+            For i As Integer = Von + 1 To Zeilen.Count - 1
                 If IstSection(Zeilen(i)) Then Exit For
                 Dim p As Integer = Zeilen(i).IndexOf("="c)
                 If p > 0 AndAlso String.Equals(Zeilen(i).Substring(0, p).Trim, Key, StringComparison.OrdinalIgnoreCase) Then Return i
