@@ -111,6 +111,7 @@ Public Class EinstellungenTests
                         e.txtBestellFirma.Text = "Muster & Co GmbH"
                         e.txtBestellVName.Text = "Anna"
                         e.txtBestellNName.Text = "Muster"
+                        e.txtBestellBemerkung.Text = "Bitte bis Freitag"
                         e.btBestellen.PerformClick()
                         e.Close()
                     End Sub)
@@ -124,6 +125,7 @@ Public Class EinstellungenTests
             Dim bsc As String = mails.Single(Function(m) m.Contains("To: bestellung@localhost"))
             Assert.Contains("Subject: Neue Bestellung von Muster & Co GmbH (Konto anna)", bsc)
             Assert.Contains("Name: Anna Muster", bsc)
+            Assert.Contains("Bemerkung: Bitte bis Freitag", bsc)
             Assert.Contains("Firma: Muster &amp; Co GmbH", bsc)
             Assert.Contains("Partner: Example Company, info@vendor.example, http://www.vendor.example", bsc)
             Assert.Contains("Guten Tag Anna Muster,", mails.Single(Function(m) m.Contains("To: kunde@beispiel.de")))

@@ -92,6 +92,12 @@ Public Class ListenTests
         MitDialogen(Sub() haupt.EmpfängerKopierenToolStripMenuItem.PerformClick(), Antwort(DialogResult.Yes))
         Assert.Empty(Liste(u, "Adressen"))
         Assert.Equal(0, haupt.dgvEmpfaenger.RowCount)
+
+        ' A row added behind the window's back shows after F5.
+        u.Datenbank().EmpfaengerErstellen("Adressen", "", "Herr", "Bernd", "Beispiel", "01517654321")
+        Assert.Equal(0, haupt.dgvEmpfaenger.RowCount)
+        Ereignis(haupt, "OnKeyUp", New KeyEventArgs(Keys.F5))
+        Assert.Equal(1, haupt.dgvEmpfaenger.RowCount)
         haupt.Close()
     End Sub
 

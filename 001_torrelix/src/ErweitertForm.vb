@@ -48,6 +48,8 @@ Public Class ErweitertForm
 
         'Comboboxwerte setzen
         cmbBestellPaket.SelectedIndex = 0
+        ' Mono's TextBox has its own default ContextMenu, which would win over cmsTextbausteine.
+        txtTextbausteine.ContextMenu = Nothing
 
         'Textbausteine laden
 
@@ -550,6 +552,7 @@ Public Class ErweitertForm
             mail.Nachname = txtBestellNName.Text
             mail.Kundenmail = txtBestellEmail.Text
             mail.Menge = cmbBestellPaket.Text
+            mail.BemerkungKunde = txtBestellBemerkung.Text
             ' The partner data is read from the labels, so LadePartnerwerte must have run first.
             mail.PartnerFirma = lblAuftragName.Text
             mail.PartnerMail = lblAuftragMail.Text

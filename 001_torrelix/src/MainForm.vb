@@ -40,6 +40,8 @@ Public Class MainForm
 
         'Setzt Variable in der Rechten Maustaste Combobox
         tscbVariablen.SelectedItem = "%ANREDE%"
+        ' Mono's TextBox has its own default ContextMenu, which would win over cmsNachricht.
+        txtNachricht.ContextMenu = Nothing
 
         'Xml Datei prüfen, gfs. Fehlermeldung ausgeben und Programm schließen
         If XmlPruefen() = False Then
@@ -442,8 +444,9 @@ Public Class MainForm
     End Sub
 
     Private Sub MainForm_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
-        ' KeyPreview is on, so F1 reaches the form from any focused control.
+        ' KeyPreview is on, so F1 and F5 reach the form from any focused control.
         If e.KeyCode = Keys.F1 Then HilfeAnzeigen()
+        If e.KeyCode = Keys.F5 Then LoadEmpfaenger()
     End Sub
 
 #Region "Variable mit ToolstrimMenüitem einfügen"
