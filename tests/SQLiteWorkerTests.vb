@@ -17,13 +17,15 @@ Public Class SQLiteWorkerTests
         Assert.True(w.SqliteTableCreate("Artikel", "Nr"))
         Assert.True(w.SqliteTableExists("Kunde"))
         Assert.False(w.SqliteTableExists("Lieferant"))
+        Assert.False(w.SqliteTableExists("Kund"))
         Assert.True(w.SqliteTableCreateColumn("Kunde", "Vorname", SQLWorker.SqlDatenTyp.nvarchar, 50))
         Assert.False(w.SqliteTableCreateColumn("Kunde", "Vorname", SQLWorker.SqlDatenTyp.nvarchar, 50))
         Assert.True(w.SqliteTableCreateColumn("Kunde", "Ort", SQLWorker.SqlDatenTyp.nvarchar, 20))
         Assert.False(w.SqliteTableCreateColumn("Lieferant", "Ort", SQLWorker.SqlDatenTyp.nvarchar))
         Assert.True(w.SqliteColumnExist("Kunde", "Vorname"))
         Assert.False(w.SqliteColumnExist("Kunde", "Nachname"))
-        Assert.Equal({"ID|INTEGER", "Vorname|nvarchar(50)", "Ort|nvarchar(20)"}, w.SqliteTableStructure("Kunde").ToArray)
+        Assert.True(w.SqliteTableCreateColumn("Kunde", "name", SQLWorker.SqlDatenTyp.nvarchar, 20))
+        Assert.Equal({"ID|INTEGER", "Vorname|nvarchar(50)", "Ort|nvarchar(20)", "name|nvarchar(20)"}, w.SqliteTableStructure("Kunde").ToArray)
         Assert.Equal({"Artikel", "Kunde"}, w.SqliteTabellenAlleAuslesen().ToArray)
         Assert.Equal({"Kunde"}, w.SqliteTabellenAlleAuslesen("Kun").ToArray)
         Assert.Equal(0, w.EncryptionCheck())
@@ -31,8 +33,8 @@ Public Class SQLiteWorkerTests
         w.SqlString = "INSERT INTO Kunde (Vorname, Ort) VALUES ('Anna', 'Berlin'), ('Bernd', NULL)"
         Assert.Equal(2, CInt(w.SqliteInsert))
         Assert.Equal(2, w.SqliteUpdate())
-        w.SqlString = "SELECT * FROM Kunde ORDER BY ID"
-        Assert.Equal({"1;Anna;Berlin;", "2;Bernd;"}, w.SqliteSelectDataList().ToArray)
+        w.SqlString = "SELECT ID, Ort, Vorname FROM Kunde ORDER BY ID"
+        Assert.Equal({"1;Berlin;Anna;", "2;;Bernd;"}, w.SqliteSelectDataList().ToArray)
         w.SqlString = "SELECT Vorname FROM Kunde ORDER BY ID"
         Assert.Equal("Anna|Bernd|", w.SqliteSelectSingleValue())
         Assert.Equal(-2, w.SqliteDelete)

@@ -181,6 +181,7 @@ Public Class SQLiteWorker
                 Return False
             End If
         Catch ex As Exception
+            ConnState(Connstatus.close)
             Return False
         End Try
     End Function
@@ -353,16 +354,16 @@ Public Class SQLiteWorker
                             Return True
                         End Using
                     Else
-                        ConnState(Connstatus.open)
+                        ConnState(Connstatus.close)
                         Return False
                     End If
 
                 Else
-                    ConnState(Connstatus.open)
+                    ConnState(Connstatus.close)
                     Return False
                 End If
             Else
-                ConnState(Connstatus.open)
+                ConnState(Connstatus.close)
                 Return False
             End If
         Catch ex As Exception
@@ -393,20 +394,20 @@ Public Class SQLiteWorker
                     End Using
                     ConnState(Connstatus.close)
 
-                    ' The names are joined as "ID|Vorname|" and tested as a substring, so
-                    ' SpaltenName "Name" also counts as present. The test is case-sensitive.
-                    If returnstring.Contains(SpaltenName) Then
+                    ' The names are joined as "ID|Vorname|" and tested as whole names, so
+                    ' SpaltenName "Name" does not match "Vorname". The test is case-sensitive.
+                    If ("|" & returnstring).Contains("|" & SpaltenName & "|") Then
                         Return True
                     Else
                         Return False
                     End If
 
                 Else
-                    ConnState(Connstatus.open)
+                    ConnState(Connstatus.close)
                     Return False
                 End If
             Else
-                ConnState(Connstatus.open)
+                ConnState(Connstatus.close)
                 Return False
             End If
         Catch ex As Exception
@@ -436,15 +437,15 @@ Public Class SQLiteWorker
 
                 ConnState(Connstatus.close)
 
-                ' This is the same substring test, over text such as "Kunde|Artikel|", so
-                ' TabellenName "Kund" returns True.
-                If returnstring.Contains(TabellenName) Then
+                ' This is the same whole-name test, over text such as "Kunde|Artikel|", so
+                ' TabellenName "Kund" returns False.
+                If ("|" & returnstring).Contains("|" & TabellenName & "|") Then
                     Return True
                 Else
                     Return False
                 End If
             Else
-                ConnState(Connstatus.open)
+                ConnState(Connstatus.close)
                 Return False
             End If
         Catch ex As Exception
@@ -663,10 +664,9 @@ Public Class SQLiteWorker
                                 For i As Integer = 0 To Reader.FieldCount - 1
 
                                     Try
-                                        ' A NULL column adds neither a value nor a separator, so
-                                        ' the row (1, NULL, "x") gives "1;x;" and the column
-                                        ' positions shift.
-                                        If Reader.IsDBNull(i) = True Then Continue For
+                                        ' A NULL column adds only the separator, so the row
+                                        ' (1, NULL, "x") gives "1;;x;" and keeps the positions.
+                                        If Reader.IsDBNull(i) = True Then Entity += Seperator : Continue For
                                         'lese i-te spalte der Row aus
                                         Entity += Reader.GetValue(i).ToString + Seperator
 
