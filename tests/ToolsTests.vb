@@ -54,15 +54,20 @@ Public Class ToolsTests
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
         listener.Start()
         Dim server As New Thread(Sub()
-                                     Dim ctx As HttpListenerContext = listener.GetContext()
-                                     Dim antwort As Byte() = Text.Encoding.UTF8.GetBytes("  0|gesendet " & ctx.Request.QueryString("nr") & vbCrLf)
-                                     ctx.Response.ContentLength64 = antwort.Length
-                                     ctx.Response.OutputStream.Write(antwort, 0, antwort.Length)
-                                     ctx.Response.Close()
+                                     For n As Integer = 1 To 3
+                                         Dim ctx As HttpListenerContext = listener.GetContext()
+                                         Dim antwort As Byte() = Text.Encoding.UTF8.GetBytes("  0|gesendet " & ctx.Request.QueryString("nr") & vbCrLf)
+                                         ctx.Response.ContentLength64 = antwort.Length
+                                         ctx.Response.OutputStream.Write(antwort, 0, antwort.Length)
+                                         ctx.Response.Close()
+                                     Next
                                  End Sub)
         server.Start()
         Try
-            Assert.Equal("0|gesendet 42", HttpTools.SMS_HTTP_SEND("http://127.0.0.1:" & port & "/send?nr=42", False, False, "", 0, "", ""))
+            ' Each reply is released, so a third send to the same server still gets through.
+            For nr As Integer = 41 To 43
+                Assert.Equal("0|gesendet " & nr, HttpTools.SMS_HTTP_SEND("http://127.0.0.1:" & port & "/send?nr=" & nr, False, False, "", 0, "", ""))
+            Next
         Finally
             server.Join(5000)
             listener.Stop()
@@ -100,7 +105,7 @@ Public Class ToolsTests
         Assert.Equal("", Utility.INI_Read("System", "VerzeichnisPfad", Utility.eMustExist, datei))
         Assert.Equal("a@b.de", Utility.INI_Read("System", "KdMailAdr", "", datei))
 
-        ' The partner file's first lines have neither brackets nor "="; the SMTP template has keys before any section.
+        ' The partner file's first lines have neither brackets nor "="; an older SMTP template has keys before any section.
         File.WriteAllLines(datei, {"PARTNER", "FIRMA", "MAIL"})
         Assert.Equal("", Utility.INI_Read("PARTNER", "FIRMA", String.Empty, datei))
         File.WriteAllLines(datei, {"; SMTP Einstellungen", "SmtpServer=", "SmtpUser="})

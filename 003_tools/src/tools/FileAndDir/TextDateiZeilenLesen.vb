@@ -42,10 +42,10 @@ Public Class TextDateiZeilenLesen
 
         Dim myFilestream As IO.FileStream
         Dim myStreamReader As IO.StreamReader
-        myFilestream = New IO.FileStream(myTextDatei, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-        myStreamReader = New IO.StreamReader(myFilestream)
         Try
             If IO.File.Exists(myTextDatei) Then
+                myFilestream = New IO.FileStream(myTextDatei, IO.FileMode.Open, IO.FileAccess.Read)
+                myStreamReader = New IO.StreamReader(myFilestream)
                 myStreamReader.BaseStream.Seek(0, IO.SeekOrigin.Begin)
                 ' Peek returns -1 at the end of the stream, so an empty file gives an empty list
                 ' rather than Nothing.

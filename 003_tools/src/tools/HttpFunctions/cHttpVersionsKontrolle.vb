@@ -195,6 +195,7 @@ Public Class HttpTools
                 Dim stream As System.IO.Stream = Antwort.GetResponseStream()
                 Dim reader As New System.IO.StreamReader(stream)
                 Dim myResult As String = reader.ReadToEnd
+                Antwort.Close()
                 Return myResult.Trim
             Catch eweb As System.Net.WebException
                 ' Errors are not thrown; they are returned as text passed through Utility.CryptNew,
