@@ -84,6 +84,8 @@ Public Class DateiServer
     Inherits LokalerDienst
 
     Private ReadOnly _ordner As String
+    ''' <summary>Milliseconds each answer waits, as on a slow line.</summary>
+    Public Verzoegerung As Integer
 
     Public Sub New(ByVal Ordner As String)
         MyBase.New(0)
@@ -105,6 +107,7 @@ Public Class DateiServer
         Dim datei As String = Path.Combine(_ordner, name)
         Dim inhalt As Byte() = If(File.Exists(datei), File.ReadAllBytes(datei), New Byte() {})
         Dim kopf As Byte() = Text.Encoding.ASCII.GetBytes(If(File.Exists(datei), "HTTP/1.0 200 OK", "HTTP/1.0 404 Not Found") & vbCrLf & "Content-Length: " & inhalt.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+        Thread.Sleep(Verzoegerung)
         Strom.Write(kopf, 0, kopf.Length)
         Strom.Write(inhalt, 0, inhalt.Length)
     End Sub

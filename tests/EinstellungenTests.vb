@@ -27,6 +27,9 @@ Public Class EinstellungenTests
                 Assert.Equal("", e.txtTextbausteine.Text)
                 e.btTBLoeschen.PerformClick()
                 Assert.Equal("Viele Grüße, %VORNAME%", e.txtTextbausteine.Text)
+                ' Enter in the variable box with no variable chosen inserts nothing.
+                Ereignis(e.ToolStripComboBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Assert.Equal("Viele Grüße, %VORNAME%", e.txtTextbausteine.Text)
                 e.btSchließen.PerformClick()
             End Sub,
             Sub(f) CType(f, torrelix.NeuTextbaustein).btAbbrechen.PerformClick(),
@@ -42,6 +45,17 @@ Public Class EinstellungenTests
         haupt.txtNachricht.SelectionStart = 7
         Ereignis(haupt.tscbTextbausteine, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.Equal("Hallo! Viele Grüße, %VORNAME%", haupt.txtNachricht.Text)
+
+        ' With every text block deleted, typed text has nowhere to be saved.
+        Einstellungsfenster(haupt,
+            Sub(e)
+                e.TabControl1.SelectedTab = e.Textbausteine
+                e.btTBLoeschen.PerformClick()
+                e.txtTextbausteine.Text = "ohne Baustein"
+                e.btTBSpeichern.PerformClick()
+                e.Close()
+            End Sub,
+            Antwort(DialogResult.Yes))
         haupt.Close()
     End Sub
 
@@ -98,7 +112,8 @@ Public Class EinstellungenTests
         Dim haupt As torrelix.MainForm = u.Hauptfenster()
         Dim vorlagen As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "Bestellvorlagen"))
         Dim alterProxy As IWebProxy = WebRequest.DefaultWebProxy
-        Using senke As New SmtpSenke(), server As New DateiServer(vorlagen)
+        ' Each template comes slowly, so the order must wait for complete downloads.
+        Using senke As New SmtpSenke(), server As New DateiServer(vorlagen) With {.Verzoegerung = 300}
             ' The vendor's service address in the program is reached through this machine's file server.
             WebRequest.DefaultWebProxy = New WebProxy(server.Adresse)
             Dim meldungen As List(Of String)
@@ -171,6 +186,8 @@ Public Class EinstellungenTests
         Dim ohne As New Umgebung()
         haupt = ohne.Hauptfenster()
         Assert.Equal("Dorremex EDV Services GbR ", haupt.lblPartnerName.Text)
+        ' Without a partner there is no web address to open.
+        Klick(haupt.lblPartnerWebadr)
         Assert.NotEqual(New Drawing.Size(20, 10), haupt.pbPartner.Image.Size)
         Einstellungsfenster(haupt,
             Sub(e)

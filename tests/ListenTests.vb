@@ -54,6 +54,10 @@ Public Class ListenTests
                         d.txtVorname.Text = "Anna"
                         d.txtNachname.Text = "Muster"
                         d.txtMobilnummer.Text = "01721234567"
+                        ' Ctrl+Z is left to the text box, as any Ctrl key other than A, C, V and X.
+                        Dim strgZ As New KeyEventArgs(Keys.Control Or Keys.Z)
+                        Ereignis(d.txtMobilnummer, "OnKeyDown", strgZ)
+                        Assert.False(strgZ.SuppressKeyPress)
                         d.btSpeichern.PerformClick()
                     End Sub)
         Assert.Equal({"O'Neil GmbH|Frau|Anna|Muster|01721234567"}, Liste(u, "Adressen"))
@@ -64,6 +68,9 @@ Public Class ListenTests
                     Sub(f)
                         Dim d As torrelix.EmpfaengerAendern = CType(f, torrelix.EmpfaengerAendern)
                         Assert.Equal("Anna", d.txtVorname.Text)
+                        Dim strgZ As New KeyEventArgs(Keys.Control Or Keys.Z)
+                        Ereignis(d.txtMobilnummer, "OnKeyDown", strgZ)
+                        Assert.False(strgZ.SuppressKeyPress)
                         d.txtVorname.Text = "Anne"
                         d.btSpeichern.PerformClick()
                     End Sub)
@@ -73,13 +80,25 @@ Public Class ListenTests
         haupt.EmpfängerDuplizierenToolStripMenuItem.PerformClick()
         Assert.Equal(2, haupt.dgvEmpfaenger.RowCount)
 
+        Dim ergebnis As DialogResult
         Dim nachKunden As Action(Of Form) = Sub(f)
                                                  Dim d As torrelix.ListeWaehlen = CType(f, torrelix.ListeWaehlen)
                                                  d.cmbListen.SelectedItem = "Kunden"
                                                  d.btAuswaehlen.PerformClick()
+                                                 ergebnis = d.DialogResult
                                              End Sub
+        ' Escape cancels the dialog and moves nobody.
+        Waehle(haupt, 0)
+        MitDialogen(Sub() haupt.AusgewählteEmpfängerInAndereEmpfängerlisteVerschiebenToolStripMenuItem.PerformClick(),
+                    Sub(f)
+                        CType(f, torrelix.ListeWaehlen).cmbListen.SelectedItem = "Kunden"
+                        Privat(f, "ProcessDialogKey", Keys.Escape)
+                    End Sub)
+        Assert.Empty(Liste(u, "Kunden"))
+        Assert.Equal(2, Liste(u, "Adressen").Length)
         Waehle(haupt, 0)
         MitDialogen(Sub() haupt.AusgewählteEmpfängerInAndereEmpfängerlisteKopierenToolStripMenuItem.PerformClick(), nachKunden)
+        Assert.Equal(DialogResult.OK, ergebnis)
         Assert.Single(Liste(u, "Kunden"))
         Assert.Equal(2, Liste(u, "Adressen").Length)
 
@@ -121,8 +140,11 @@ Public Class ListenTests
                         d.cmbSeparator.SelectedItem = ";"
                         d.chbHeaderzeile.Checked = True
                         d.cmbEmpfaengerliste.SelectedItem = "Kunden"
+                        Assert.Contains("*.csv", d.ofdImport.Filter)
                         ' As btOeffnen does with the file chosen in its file dialog.
                         Assert.True(CBool(Privat(d, "DateiKontrollieren", csv)))
+                        ' The file is released after the check, as after the import below.
+                        File.Open(csv, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
                         d.txtPfad.Text = csv
                         For k As Integer = 0 To 4
                             d.lvImport.FocusedItem = d.lvImport.Items(k)
@@ -133,6 +155,7 @@ Public Class ListenTests
                     End Sub,
                     zuordnen(0), zuordnen(1), zuordnen(2), zuordnen(3), zuordnen(4))
         Assert.Equal({"Muster GmbH|Frau|Anna|Muster|01721234567", "Beispiel AG|Herr|Bernd|Beispiel|0151-1234567"}, Liste(u, "Kunden"))
+        File.Open(csv, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
         haupt.Close()
     End Sub
 

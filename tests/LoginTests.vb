@@ -52,6 +52,9 @@ Public Class LoginTests
         Assert.False(File.Exists(registrierungen))
 
         login.txtPLZ.Text = "10115"
+        login.cbProxyIndividuell.Checked = True
+        Assert.Equal({"Bitte geben Sie einen gültigen Proxy-Port ein. "}, MitDialogen(Sub() login.btRegistrieren.PerformClick()).ToArray)
+        login.cbProxyIndividuell.Checked = False
         Dim meldungen As List(Of String) = MitDialogen(Sub() login.btRegistrieren.PerformClick())
         Assert.StartsWith("Vielen Dank für Ihre Testregistrierung.", meldungen.Single)
         Dim zeile As String = File.ReadAllLines(registrierungen).Single

@@ -79,7 +79,7 @@ Public Class RegelnTests
         Dim u As New Umgebung()
         Dim haupt As New torrelix.MainForm(u.Ini, u.PartnerIni, u.LogPfad)
         For Each fall As String() In {({"01721234567", "+491721234567"}), ({"0171 1234567", "+491711234567"}), ({"0151-1234567", "01511234567"}),
-                                      ({"(030) 1234.5678", "03012345678"}), ({"+491721234567", "+491721234567"}), ({"12345", ""}), ({"0171234", ""}), ({"4930123456789", ""})}
+                                      ({"(030) 1234.5678", "03012345678"}), ({"+491721234567", "+491721234567"}), ({"+43 664 1234567", "+436641234567"}), ({"12345", ""}), ({"0171234", ""}), ({"4930123456789", ""})}
             Assert.Equal(fall(1), Privat(haupt, "RufnummerEinarbeiten", fall(0)))
         Next
         haupt.txtNachricht.Text = "%ANREDE% %VORNAME% %NACHNAME%, %FIRMA%, %RUFNUMMER%, %HEUTE%"

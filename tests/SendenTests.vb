@@ -45,14 +45,14 @@ Public Class SendenTests
 
     <Fact>
     Public Sub Senden_ZuWenigGuthabenSendetNichts()
-        Dim u As New Umgebung(Guthaben:=2)
+        Dim u As New Umgebung(Guthaben:=1)
         Dim haupt As torrelix.MainForm = MitZweiEmpfaengern(u)
         haupt.txtNachricht.Text = "Hallo"
         haupt.dgvEmpfaenger.SelectAll()
         Dim meldungen As List(Of String) = MitDialogen(Sub() haupt.btSenden.PerformClick())
-        Assert.StartsWith("Ihr Kredit reicht nicht für diese Nachricht aus. Es sind noch 2 Credits", meldungen.Single)
+        Assert.StartsWith("Ihr Kredit reicht nicht für diese Nachricht aus. Es sind noch 1 Credits", meldungen.Single)
         Assert.Empty(Umgebung.Ausgang())
-        Assert.Equal("2", Umgebung.Guthaben())
+        Assert.Equal("1", Umgebung.Guthaben())
         haupt.Close()
     End Sub
 

@@ -488,11 +488,9 @@ Partial Public Class Bestellmailsenden
         End If
         Try
             Dim DLW As New WebClient
-            ' DownloadFileAsync returns at once. This Catch sees only errors raised when
-            ' starting, such as an invalid URI. Transfer errors are reported through the
-            ' WebClient completion event.
-            DLW.DownloadFileAsync(New Uri(HttpDateiPfad), tmpLokalerPfad)
-            wait(200)
+            ' DownloadFile returns when the file is complete. A failed transfer throws into the
+            ' Catch below and leaves no local file.
+            DLW.DownloadFile(New Uri(HttpDateiPfad), tmpLokalerPfad)
             If File.Exists(tmpLokalerPfad) Then
                 Return True
             Else

@@ -67,6 +67,7 @@ Partial Public Class CsvImport
                     End If
 
                 Loop Until strLine Is Nothing
+                Datei.Close()
 
                 ' If no line passed the check, Import is empty, nothing is written and the dialog
                 ' still closes.
@@ -241,7 +242,7 @@ Partial Public Class CsvImport
         With Me.ofdImport
             ' Reset also clears Filter and Title, so both are set again afterwards.
             .Reset()
-            .Filter = "Tabellendateien|*.tsv"
+            .Filter = "Tabellendateien|*.csv;*.tsv"
             .Title = "Öffnen einer vorhandenen Adressdatei"
             .FileName = ""
         End With
@@ -387,6 +388,8 @@ Partial Public Class CsvImport
         Catch ex As Exception
             MessageBox.Show("Fehler beim Öffnen einer Datei")
             Return False
+        Finally
+            importdatei.Close()
         End Try
 
     End Function

@@ -113,9 +113,6 @@ Public Class EmpfaengerAendern
                     txtMobilnummer.Cut()
                     e.SuppressKeyPress = True
             End Select
-
-            txtMobilnummer.Copy()
-            e.SuppressKeyPress = True
         End If
     End Sub
 

@@ -116,9 +116,6 @@ Public Class EmpfaengerErstellen
                     Me.txtMobilnummer.Cut()
                     e.SuppressKeyPress = True
             End Select
-            ' Copy
-            Me.txtMobilnummer.Copy()
-            e.SuppressKeyPress = True
         End If
     End Sub
 

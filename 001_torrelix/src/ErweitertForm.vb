@@ -132,21 +132,20 @@ Public Class ErweitertForm
     End Sub
 
     Private Sub cmsTextbausteine_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cmsTextbausteine.PreviewKeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso ToolStripComboBox1.SelectedItem IsNot Nothing Then
             Dim start As Integer = txtTextbausteine.SelectionStart
             ' Setting Text resets the caret, so the insert position is captured first. The
             ' placeholder is the selected variable wrapped in "[" on both sides.
             txtTextbausteine.Text = txtTextbausteine.Text.Insert(start, "[" & ToolStripComboBox1.SelectedItem & "[")
             ' Places the caret after the inserted text: the name length plus the two brackets. For
-            ' example, "Firma" inserted at 10 gives "[Firma[" and a caret at 17. SelectedItem is
-            ' dereferenced here, so an entry must be selected.
+            ' example, "Firma" inserted at 10 gives "[Firma[" and a caret at 17.
             txtTextbausteine.SelectionStart = start + ToolStripComboBox1.SelectedItem.ToString.Length + 2
         End If
     End Sub
 
     Private Sub ToolStripComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ToolStripComboBox1.KeyDown
 
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso ToolStripComboBox1.SelectedItem IsNot Nothing Then
             Dim start As Integer = txtTextbausteine.SelectionStart
             txtTextbausteine.Text = txtTextbausteine.Text.Insert(start, "[" & ToolStripComboBox1.SelectedItem & "[")
             txtTextbausteine.SelectionStart = start + ToolStripComboBox1.SelectedItem.ToString.Length + 2
@@ -194,7 +193,8 @@ Public Class ErweitertForm
             txtTextbausteine.ScrollBars = ScrollBars.None
         End If
 
-        btTBSpeichern.Enabled = True
+        ' Without a selected text block there is nothing to save the text into.
+        btTBSpeichern.Enabled = cmbTextbausteine.SelectedItem IsNot Nothing
     End Sub
     ''' <summary>
     ''' Tätigkeiten bei änderung der combobox

@@ -39,7 +39,7 @@ Partial Class ListeWaehlen
         '
         'btAuswaehlen
         '
-        Me.btAuswaehlen.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btAuswaehlen.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btAuswaehlen.Location = New System.Drawing.Point(12, 51)
         Me.btAuswaehlen.Name = "btAuswaehlen"
         Me.btAuswaehlen.Size = New System.Drawing.Size(128, 23)
@@ -59,7 +59,7 @@ Partial Class ListeWaehlen
         'ListeWaehlen
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
-        Me.CancelButton = Me.btAuswaehlen
+        Me.CancelButton = Me.btAbbrechen
         Me.ClientSize = New System.Drawing.Size(288, 84)
         Me.Controls.Add(Me.btAbbrechen)
         Me.Controls.Add(Me.btAuswaehlen)

@@ -61,14 +61,19 @@ Public Class ListeWaehlen
                 'neuer Teilnehmer
                 If dbManager.EmpfaengerErstellen(CStr(cmbListen.SelectedItem), u(1), u(2), u(3), u(4), u(5)) Then
                     If uQuelle IsNot "" Then
-                        dbManager.EmpfaengerLoeschen(uQuelle, u(0))
+                        If Not dbManager.EmpfaengerLoeschen(uQuelle, u(0)) Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
                     End If
+                Else
+                    Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 End If
             Next
         Catch ex As Exception
             ' Recipients processed before the exception stay moved.
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
         End Try
+        If Me.DialogResult = Windows.Forms.DialogResult.Cancel Then
+            MessageBox.Show("Es konnten nicht alle Empfänger übernommen werden.", "Achtung", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
 
         Me.Close()
     End Sub

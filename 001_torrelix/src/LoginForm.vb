@@ -19,7 +19,7 @@ Public Class LoginForm
 
         AutoUpdaterDotNET.AutoUpdater.LetUserSelectRemindLater = True
         AutoUpdaterDotNET.AutoUpdater.OpenDownloadPage = False
-        AutoUpdaterDotNET.AutoUpdater.AppCastURL = "http://www.produkt-seite.example/update.xml"
+        AutoUpdaterDotNET.AutoUpdater.AppCastURL = "https://www.produkt-seite.example/update.xml"
         AutoUpdaterDotNET.AutoUpdater.Start()
 
         System.Threading.Thread.Sleep(500)
@@ -92,7 +92,6 @@ Public Class LoginForm
     End Sub
     Private Sub btAbbrechen2_Click(ByVal e As Object, ByVal o As System.EventArgs) Handles btAbbrechen2.Click
 
-        DatenPruefung()
         Me.Close()
 
     End Sub
@@ -109,6 +108,9 @@ Public Class LoginForm
             Return False
         ElseIf txtOrt.Text = String.Empty Or txtOrt.Text.Replace(" ", "") = String.Empty Then
             MessageBox.Show("Bitte geben eine Ort ein. ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
+        ElseIf cbProxyIndividuell.Checked AndAlso Not Integer.TryParse(txtProPort.Text, 0) Then
+            MessageBox.Show("Bitte geben Sie einen gültigen Proxy-Port ein. ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         Else
 
@@ -239,6 +241,8 @@ Public Class LoginForm
     End Sub
     Private Sub cbProxyIndividuell_CheckedChanged(ByVal e As Object, ByVal o As System.EventArgs) Handles cbProxyIndividuell.CheckedChanged
 
+        mLoginIni.ProxyIndividuel = cbProxyIndividuell.Checked
+        If cbProxyIndividuell.Checked Then Me.cbProxyDefault.Checked = False
         txtProPasswort.Enabled = cbProxyIndividuell.Checked
         txtProPort.Enabled = cbProxyIndividuell.Checked
         txtProServer.Enabled = cbProxyIndividuell.Checked

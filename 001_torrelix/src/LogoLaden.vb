@@ -29,7 +29,7 @@ Public Class LogoLaden
       Dim grafik As New Bitmap(Bild)
       hoehe_breite(0) = grafik.Height
       hoehe_breite(1) = grafik.Width
-      grafik = Nothing
+      grafik.Dispose()
       Return hoehe_breite
     Catch ex As Exception
       Return hoehe_breite

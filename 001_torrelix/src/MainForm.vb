@@ -46,9 +46,8 @@ Public Class MainForm
         'Xml Datei prüfen, gfs. Fehlermeldung ausgeben und Programm schließen
         If XmlPruefen() = False Then
             MessageBox.Show("Die XML-Datei kann nicht geöffnet werden! Bitte starten Sie das Programm erneut, um die Datei zu übertragen!", "ERROR 666", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            ' Close does not leave this handler, so the steps below still run before the form
-            ' closes.
             Me.Close()
+            Exit Sub
         End If
 
         'Einträge in die Listenübersichtbox laden
@@ -405,11 +404,11 @@ Public Class MainForm
     End Sub
 
     Private Sub pbPartner_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbPartner.Click
-        Process.Start(lblPartnerWebadr.Text)
+        If lblPartnerWebadr.Text <> "-" Then Process.Start(lblPartnerWebadr.Text)
     End Sub
 
     Private Sub lblPartnerWebadr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblPartnerWebadr.Click
-        Process.Start(lblPartnerWebadr.Text)
+        If lblPartnerWebadr.Text <> "-" Then Process.Start(lblPartnerWebadr.Text)
     End Sub
 
     Private Sub lblPartnerMail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblPartnerMail.Click
@@ -530,7 +529,7 @@ Public Class MainForm
     'Textbaustein hinzufügen
     Private Sub tscbTextbausteine_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscbTextbausteine.KeyDown
 
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso tscbTextbausteine.SelectedItem IsNot Nothing Then
             Dim sp As Integer = txtNachricht.SelectionStart
 
             Dim tb As New Textbaustein(KEY.XmlPath, KEY.LogPfad)
@@ -650,9 +649,9 @@ Public Class MainForm
         ' handler writes into txtEmfaenger. If that text is reworded, this check must change with
         ' it, or every send takes the single-number branch.
         If txtEmfaenger.Text Like "Achtung: *" Then
-            ' The credit must be strictly greater than the number of selected rows. With 5 credits
-            ' and 5 rows nothing is sent and the message box is shown.
-            If klimit > dgvEmpfaenger.SelectedRows.Count Then
+            ' The credit must cover the number of selected rows. With 4 credits and 5 rows nothing
+            ' is sent and the message box is shown.
+            If klimit >= dgvEmpfaenger.SelectedRows.Count Then
                 For Each row In dgvEmpfaenger.SelectedRows
                     'Empfänger ziehen und checken
                     empfaenger = row.Cells(5).Value.ToString
@@ -670,8 +669,8 @@ Public Class MainForm
                         Dim senden As String = sms.SendSingle(KEY.User, KEY.Password, nachricht, empfaenger, TorreLix.Send2.Sms.SmsTypeEnum.GoldPlus, de_absender, dtpDatum.Text & " " & dtpUhrzeit.Text)
 
                         ' The reply is read as "code|text". Only a reply starting with "0" counts
-                        ' as sent, and only then is split(1) read. Any other reply is parsed as an
-                        ' integer error code, which fails if the first part is not numeric.
+                        ' as sent, and only then is split(1) read. Any other reply is an error code,
+                        ' whose readable text is shown and logged.
                         Dim split As String() = senden.Split({"|"c})
                         If senden.StartsWith("0") Then
                             response = split(1)
@@ -682,7 +681,9 @@ Public Class MainForm
                             ' account again.
                             klimit -= 1
                         Else
-                            sms.FehlerKlarTextzurueckgeben(Integer.Parse(split(0)))
+                            response = sms.FehlerKlarTextzurueckgeben(Val(split(0)))
+                            SetStatus("> " & empfaenger & " < - " & response)
+                            tools.Logger.Logschreiben("> " & empfaenger & " < - " & response & " - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
                         End If
                     Else
                         tools.Logger.Logschreiben("> " & row.Cells(5).Value.ToString & " <" & " fehlerhafte Rufnummer - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
@@ -713,7 +714,9 @@ Public Class MainForm
                         tools.Logger.Logschreiben("> " & empfaenger & " < - " & response & " - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
                         klimit -= 1
                     Else
-                        sms.FehlerKlarTextzurueckgeben(Integer.Parse(split(0)))
+                        response = sms.FehlerKlarTextzurueckgeben(Val(split(0)))
+                        SetStatus("> " & empfaenger & " < - " & response)
+                        tools.Logger.Logschreiben("> " & empfaenger & " < - " & response & " - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
                     End If
                 Else
                     tools.Logger.Logschreiben("> " & txtEmfaenger.Text & " <" & " fehlerhafte Rufnummer - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
@@ -852,7 +855,7 @@ Public Class MainForm
         End If
 
 ok:
-        If Not clean.StartsWith("0") AndAlso Not clean.StartsWith("+4917") Then
+        If Not clean.StartsWith("0") AndAlso Not clean.StartsWith("+") Then
             receptNumberOut = String.Empty
         Else
             receptNumberOut = clean
@@ -897,8 +900,6 @@ ok:
                     txtEmfaenger.Cut()
                     e.SuppressKeyPress = True
             End Select
-            txtEmfaenger.Copy()
-            e.SuppressKeyPress = True
         End If
     End Sub
 #End Region

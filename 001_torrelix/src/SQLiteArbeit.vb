@@ -23,10 +23,12 @@ Public Class SQLiteArbeit
 
     ''' <summary>
     ''' Builds a table with the ID key column, then five nvarchar(255) columns. If any step fails,
-    ''' the table is dropped so no half-built list remains. An invalid name or an existing table
-    ''' gives False, because Nothing converts to False here.
+    ''' the table is dropped so no half-built list remains; a list that already existed is never
+    ''' dropped. An invalid name or an existing table gives False, because Nothing converts to
+    ''' False here.
     ''' </summary>
     Public Function ListeErstellen(ByVal _Name As String) As Boolean
+        Dim neu As Boolean = False
         Try
 
             ' The name is checked first because it is written unquoted into CREATE, INSERT,
@@ -38,6 +40,7 @@ Public Class SQLiteArbeit
 
             ' An existing list is left untouched and the caller gets False.
             If SQLiteWorker.SqliteTableExists(_Name) = False Then
+                neu = True
                 If SQLiteWorker.SqliteTableCreate(_Name, "ID") = False Then
                     Logger.Logschreiben("Fehler in ListeErstellen: Primary Key Spalte konnte für Tabelle " & _Name & " nicht erstellt werden. Tabelle wurde daher wieder gelöscht.")
                     TabelleLoeschen(_Name)
@@ -77,7 +80,7 @@ Public Class SQLiteArbeit
 
         Catch ex As Exception
             Logger.Logschreiben("Fehler in ListeErstellen: Tablle: " & _Name & " konnte nicht erstellt werden. Vermutlich falsche Zeichen verwendet.")
-            TabelleLoeschen(_Name)
+            If neu Then TabelleLoeschen(_Name)
             Return False
         End Try
 

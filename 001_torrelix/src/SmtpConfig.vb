@@ -170,6 +170,7 @@ Public Class SmtpConfig
           ' Key names come from the enum member names, the same ToString values used for reads and
           ' writes, so renaming a member leaves older files with an orphaned key.
           sw.WriteLine("; " & iniEnum.Header.SMTP.ToString & " Einstellungen")
+          sw.WriteLine("[" & iniEnum.Header.SMTP.ToString & "]")
           sw.WriteLine(iniEnum.SystemKey.SmtpServer.ToString & "=")
           sw.WriteLine(iniEnum.SystemKey.SmtpUser.ToString & "=")
           sw.WriteLine(iniEnum.SystemKey.SmtpPasswort.ToString & "=")
