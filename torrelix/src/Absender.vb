@@ -12,7 +12,7 @@ Public Class Absender
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lblAbsender.Text = "Absender Rufnummer " & gID & " eingeben:"
         ' Replaces the icon set by the designer.
-        Me.Icon = System.Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon())
+        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon())
 
         ' Only IDs 1, 2 and 3 are handled; any other ID leaves the box empty.
         Select Case gID

@@ -53,6 +53,6 @@ Public Class ColumnAssignmentDialog
     End Sub
 
     Private Sub Zuordnung_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon())
+        Me.Icon = Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon())
     End Sub
 End Class

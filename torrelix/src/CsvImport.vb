@@ -36,7 +36,7 @@ Partial Public Class CsvImport
 
     Private Sub CsvImport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.AdressListen_anzeigen()
-        Me.Icon = Icon.FromHandle(Resources.ResourceStrings.BitmapResource7().GetHicon())
+        Me.Icon = Icon.FromHandle(My.Resources.Programmsymbol().GetHicon())
 
     End Sub
 

@@ -130,7 +130,7 @@ Public Class EmpfaengerAendern
     Private Sub EmpfaengerAendern_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' This replaces the icon set in InitializeComponent.
-        Me.Icon = System.Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon)
+        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon)
 
     End Sub
 End Class

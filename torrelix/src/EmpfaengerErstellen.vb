@@ -142,6 +142,6 @@ Public Class EmpfaengerErstellen
     ''' <remarks></remarks>
     Private Sub EmpfaengerErstellen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This replaces the icon that InitializeComponent loaded from the form resources.
-        Me.Icon = System.Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon())
+        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon())
     End Sub
 End Class

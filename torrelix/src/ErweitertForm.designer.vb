@@ -794,7 +794,7 @@ Partial Class ErweitertForm
         'PictureBox2
         '
         Me.PictureBox2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox2.Image = Global.Resources.ResourceStrings.BitmapResource8()
+        Me.PictureBox2.Image = Global.torrelix.My.Resources.Resources.Logo()
         Me.PictureBox2.Location = New System.Drawing.Point(8, 3)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.Size = New System.Drawing.Size(198, 65)
@@ -878,7 +878,7 @@ Partial Class ErweitertForm
         'PictureBox1
         '
         Me.PictureBox1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox1.Image = Global.Resources.ResourceStrings.BitmapResource2()
+        Me.PictureBox1.Image = Global.torrelix.My.Resources.Resources.logoKomplettorg()
         Me.PictureBox1.Location = New System.Drawing.Point(8, 256)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(149, 70)

@@ -44,7 +44,7 @@ Public Class ErweitertForm
     ''' <remarks></remarks>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Icon setzen
-        Me.Icon = System.Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon)
+        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon)
 
         'Comboboxwerte setzen
         cmbBestellPaket.SelectedIndex = 0

@@ -17,7 +17,7 @@ Public Class ListeWaehlen
     End Sub
 
     Private Sub ListeWaehlen_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
-        Me.Icon = Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon)
+        Me.Icon = Icon.FromHandle(My.Resources.Programmsymbol().GetHicon)
 
         ListFullfill()
     End Sub

@@ -79,7 +79,7 @@ Public Class ListenBearbeiten
 
     Private Sub Listen_Bearbeiten_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Replaces the designer icon with one built from a bitmap resource.
-        Me.Icon = System.Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon)
+        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon)
 
         Me.CbFuellen()
     End Sub

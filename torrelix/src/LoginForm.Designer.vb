@@ -547,7 +547,7 @@ Partial Class LoginForm
         '
         'PictureBox1
         '
-        Me.PictureBox1.Image = Global.Resources.ResourceStrings.BitmapResource8()
+        Me.PictureBox1.Image = Global.torrelix.My.Resources.Resources.Logo()
         Me.PictureBox1.Location = New System.Drawing.Point(119, 297)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(201, 58)

@@ -15,7 +15,7 @@ Public Class LoginForm
     End Sub
     Private Sub LoginForm_Load(ByVal e As Object, ByVal o As System.EventArgs) Handles Me.Load
 
-        Me.Icon = System.Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon)
+        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon)
 
         AutoUpdaterDotNET.AutoUpdater.LetUserSelectRemindLater = True
         AutoUpdaterDotNET.AutoUpdater.OpenDownloadPage = False

@@ -20,7 +20,7 @@ Public Class LogoLaden
       ' path's backslashes.
       Return Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(tmp)))
     Else
-      Return Global.Resources.ResourceStrings.BitmapResource8
+      Return My.Resources.Logo
     End If
   End Function
   Private Function HoleSize(ByVal Bild As String) As Object

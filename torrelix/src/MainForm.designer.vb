@@ -294,7 +294,7 @@ Partial Class MainForm
         'pbReset
         '
         Me.pbReset.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.pbReset.Image = Global.Resources.ResourceStrings.BitmapResource4()
+        Me.pbReset.Image = Global.torrelix.My.Resources.Resources.neu()
         Me.pbReset.Location = New System.Drawing.Point(29, 135)
         Me.pbReset.Name = "pbReset"
         Me.pbReset.Size = New System.Drawing.Size(36, 36)
@@ -306,7 +306,7 @@ Partial Class MainForm
         'pbErweitert
         '
         Me.pbErweitert.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.pbErweitert.Image = Global.Resources.ResourceStrings.BitmapResource3()
+        Me.pbErweitert.Image = Global.torrelix.My.Resources.Resources.logoKomplettorgprint()
         Me.pbErweitert.Location = New System.Drawing.Point(87, 134)
         Me.pbErweitert.Name = "pbErweitert"
         Me.pbErweitert.Size = New System.Drawing.Size(36, 36)
@@ -400,7 +400,7 @@ Partial Class MainForm
         'pbHelp
         '
         Me.pbHelp.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.pbHelp.Image = Global.Resources.ResourceStrings.BitmapResource6()
+        Me.pbHelp.Image = Global.torrelix.My.Resources.Resources.neuplus()
         Me.pbHelp.Location = New System.Drawing.Point(442, 15)
         Me.pbHelp.Name = "pbHelp"
         Me.pbHelp.Size = New System.Drawing.Size(19, 19)

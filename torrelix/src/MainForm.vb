@@ -17,7 +17,7 @@ Public Class MainForm
 
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Icon = Drawing.Icon.FromHandle(Global.Resources.ResourceStrings.BitmapResource7().GetHicon)
+        Icon = Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon)
         Text = "sms ware  " & Application.ProductVersion
 
         'Datenbank starten

@@ -1,10 +1,9 @@
-Imports torrelix
-Namespace Global.Resources
+Namespace My.Resources
 
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-    Friend Module ResourceStrings
+    Friend Module Resources
 
         Private resourceMan As Global.System.Resources.ResourceManager
 
@@ -17,7 +16,7 @@ Namespace Global.Resources
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    resourceMan = New Global.System.Resources.ResourceManager("My.Resources.Resources", GetType(ResourceStrings).Assembly)
+                    resourceMan = New Global.System.Resources.ResourceManager("My.Resources.Resources", GetType(Resources).Assembly)
                 End If
                 Return resourceMan
             End Get
@@ -40,7 +39,7 @@ Namespace Global.Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource1() As System.Drawing.Bitmap
+        Friend ReadOnly Property logoKomplett() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("logoKomplett", resourceCulture), System.Drawing.Bitmap)
             End Get
@@ -49,7 +48,7 @@ Namespace Global.Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource2() As System.Drawing.Bitmap
+        Friend ReadOnly Property logoKomplettorg() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("logoKomplettorg", resourceCulture), System.Drawing.Bitmap)
             End Get
@@ -58,7 +57,7 @@ Namespace Global.Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource3() As System.Drawing.Bitmap
+        Friend ReadOnly Property logoKomplettorgprint() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("logoKomplettorgprint", resourceCulture), System.Drawing.Bitmap)
             End Get
@@ -67,7 +66,7 @@ Namespace Global.Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource4() As System.Drawing.Bitmap
+        Friend ReadOnly Property neu() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("neu", resourceCulture), System.Drawing.Bitmap)
             End Get
@@ -76,7 +75,7 @@ Namespace Global.Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource5() As System.Drawing.Bitmap
+        Friend ReadOnly Property neues_logo() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("neues logo", resourceCulture), System.Drawing.Bitmap)
             End Get
@@ -85,7 +84,7 @@ Namespace Global.Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource6() As System.Drawing.Bitmap
+        Friend ReadOnly Property neuplus() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("neuplus", resourceCulture), System.Drawing.Bitmap)
             End Get
@@ -94,16 +93,16 @@ Namespace Global.Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource7() As System.Drawing.Bitmap
+        Friend ReadOnly Property Programmsymbol() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("BitmapResource7", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("Programmsymbol", resourceCulture), System.Drawing.Bitmap)
             End Get
         End Property
 
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property BitmapResource8() As System.Drawing.Bitmap
+        Friend ReadOnly Property Logo() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("Logo", resourceCulture), System.Drawing.Bitmap)
             End Get
