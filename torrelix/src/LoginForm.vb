@@ -13,7 +13,7 @@ Public Class LoginForm
         InitializeComponent()
 
     End Sub
-    Private Sub LoginForm_Load(ByVal e As Object, ByVal o As System.EventArgs) Handles Me.Load
+    Private Sub LoginForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Programmsymbol().GetHicon)
 
@@ -41,7 +41,7 @@ Public Class LoginForm
 
     End Sub
 
-    Private Sub btLogin_Click_1(ByVal e As Object, ByVal o As System.EventArgs) Handles btLogin.Click
+    Private Sub btLogin_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btLogin.Click
 
         LoginbuttonKlick()
 
@@ -81,7 +81,7 @@ Public Class LoginForm
             lblFehlermeldung.Text = "Login fehlgeschlagen !"
         End If
     End Sub
-    Private Sub cbPWspeichern_CheckedChanged(ByVal e As Object, ByVal o As System.EventArgs) Handles cbPWspeichern.CheckedChanged
+    Private Sub cbPWspeichern_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPWspeichern.CheckedChanged
 
         If Me.cbPWspeichern.Checked = True Then
             mLoginIni.SavePassword = True
@@ -90,7 +90,7 @@ Public Class LoginForm
         End If
 
     End Sub
-    Private Sub btAbbrechen2_Click(ByVal e As Object, ByVal o As System.EventArgs) Handles btAbbrechen2.Click
+    Private Sub btAbbrechen2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btAbbrechen2.Click
 
         Me.Close()
 
@@ -143,7 +143,7 @@ Public Class LoginForm
         End If
 
     End Function
-    Private Sub btRegistrieren_Click(ByVal e As Object, ByVal o As System.EventArgs) Handles btRegistrieren.Click
+    Private Sub btRegistrieren_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btRegistrieren.Click
 
         If DatenPruefung() Then
 
@@ -200,7 +200,7 @@ Public Class LoginForm
         End If
 
     End Sub
-    Private Sub cbProxyDefault_CheckedChanged(ByVal e As Object, ByVal o As System.EventArgs) Handles cbProxyDefault.CheckedChanged
+    Private Sub cbProxyDefault_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbProxyDefault.CheckedChanged
 
         If Me.cbProxyDefault.Checked = True Then
             mLoginIni.ProxyDefault = True
@@ -225,21 +225,21 @@ Public Class LoginForm
         Return False
 
     End Function
-    Private Sub txtPLZ_KeyPress(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles txtPLZ.KeyPress
+    Private Sub txtPLZ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPLZ.KeyPress
 
-        Select Case Asc(o.KeyChar)
+        Select Case Asc(e.KeyChar)
             Case 48 To 57
                 If (cmbLand.SelectedItem = "Deutschland") Then
-                    If txtPLZ.Text.Length = 5 Then o.Handled = True
+                    If txtPLZ.Text.Length = 5 Then e.Handled = True
                 Else
-                    If txtPLZ.Text.Length = 4 Then o.Handled = True
+                    If txtPLZ.Text.Length = 4 Then e.Handled = True
                 End If
             Case 8
-            Case Else : o.Handled = True ' Any other character is cancelled
+            Case Else : e.Handled = True ' Any other character is cancelled
         End Select
 
     End Sub
-    Private Sub cbProxyIndividuell_CheckedChanged(ByVal e As Object, ByVal o As System.EventArgs) Handles cbProxyIndividuell.CheckedChanged
+    Private Sub cbProxyIndividuell_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbProxyIndividuell.CheckedChanged
 
         mLoginIni.ProxyIndividuel = cbProxyIndividuell.Checked
         If cbProxyIndividuell.Checked Then Me.cbProxyDefault.Checked = False
@@ -249,7 +249,7 @@ Public Class LoginForm
         txtProUser.Enabled = cbProxyIndividuell.Checked
 
     End Sub
-    Private Sub LoginForm_Resize(ByVal e As Object, ByVal o As System.EventArgs) Handles MyBase.Resize
+    Private Sub LoginForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         Me.Refresh()
 
@@ -275,12 +275,12 @@ Public Class LoginForm
         Me.Enabled = True
 
     End Sub
-    Private Sub btAbbrechen_Click(ByVal e As Object, ByVal o As System.EventArgs) Handles btAbbrechen.Click
+    Private Sub btAbbrechen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btAbbrechen.Click
 
         Me.Close()
 
     End Sub
-    Private Sub PictureBox1_Click(ByVal e As Object, ByVal o As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 
         Process.Start("http://www.produkt-seite.example/")
 
