@@ -59,9 +59,9 @@ Public Class ListeWaehlen
 
             For Each u() As String In ueListen
                 'neuer Teilnehmer
-                If dbManager.EmpfaengerErstellen(CStr(cmbListen.SelectedItem), u(1), u(2), u(3), u(4), u(5)) Then
+                If dbManager.EmpfaengerErstellen(CStr(cmbListen.SelectedItem), u(iniEnum.Spalten.Firma), u(iniEnum.Spalten.Anrede), u(iniEnum.Spalten.Vorname), u(iniEnum.Spalten.Nachname), u(iniEnum.Spalten.Mobilnummer)) Then
                     If uQuelle IsNot "" Then
-                        If Not dbManager.EmpfaengerLoeschen(uQuelle, u(0)) Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                        If Not dbManager.EmpfaengerLoeschen(uQuelle, u(iniEnum.Spalten.Id)) Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
                     End If
                 Else
                     Me.DialogResult = Windows.Forms.DialogResult.Cancel

@@ -1,7 +1,7 @@
 Public Class MainForm
 
-    Dim INIArbeit As SQLiteArbeit
-    Dim KEY As IniSettings
+    Dim Datenbank As SQLiteArbeit
+    Dim Einstellungen As IniSettings
     Dim IniPartner As IniPartner
 
     Sub New(ByVal _iniSystem As String, ByVal _iniPartner As String, ByVal _logpfad As String)
@@ -10,7 +10,7 @@ Public Class MainForm
         InitializeComponent()
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
-        KEY = New IniSettings(_iniSystem, _logpfad)
+        Einstellungen = New IniSettings(_iniSystem, _logpfad)
         IniPartner = New IniPartner(_iniPartner, _logpfad)
 
     End Sub
@@ -21,7 +21,7 @@ Public Class MainForm
         Text = "sms ware  " & Application.ProductVersion
 
         'Datenbank starten
-        INIArbeit = New SQLiteArbeit(KEY.DateiPfad, KEY.LogPfad)
+        Datenbank = New SQLiteArbeit(Einstellungen.DateiPfad, Einstellungen.LogPfad)
 
         ' This fills the list box before the Adressen table is ensured. The refresh further down
         ' runs again once the table exists.
@@ -36,7 +36,7 @@ Public Class MainForm
 
         tools.Lizenztool.InitializeDLL("x")
 
-        tools.Logger.LogPfadFestlegen(KEY.LogPfad)
+        tools.Logger.LogPfadFestlegen(Einstellungen.LogPfad)
 
         'Setzt Variable in der Rechten Maustaste Combobox
         tscbVariablen.SelectedItem = "%ANREDE%"
@@ -68,10 +68,10 @@ Public Class MainForm
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The sender choice is stored one-based so that 0 can mean nothing saved. Index 2 is
         ' stored as 3.
-        KEY.AusgewaehlterAbsender = cmbAbsender.SelectedIndex + 1
+        Einstellungen.AusgewaehlterAbsender = cmbAbsender.SelectedIndex + 1
         ' The password is blanked on close whenever saving it is switched off.
-        If KEY.SavePassword = False Then
-            KEY.Password = ""
+        If Einstellungen.SavePassword = False Then
+            Einstellungen.Password = ""
         End If
     End Sub
 
@@ -81,19 +81,19 @@ Public Class MainForm
         Try
             ' The default list is created on first start, so later steps can rely on an "Adressen"
             ' table existing.
-            If Not INIArbeit.TableExists(iniEnum.Tabellen.Adressen.ToString()) Then
-                INIArbeit.ListeErstellen(iniEnum.Tabellen.Adressen.ToString())
+            If Not Datenbank.TableExists(iniEnum.Tabellen.Adressen.ToString()) Then
+                Datenbank.ListeErstellen(iniEnum.Tabellen.Adressen.ToString())
 
             End If
             Return True
         Catch ex As Exception
-            ErrorLogger.Fehler(KEY.LogPfad, ex.ToString(), False)
+            ErrorLogger.Fehler(Einstellungen.LogPfad, ex.ToString(), False)
             Return False
         End Try
     End Function
 
     Private Function XmlPruefen() As Boolean
-        Dim tb As New Textbaustein(KEY.XmlPath, KEY.LogPfad)
+        Dim tb As New Textbaustein(Einstellungen.XmlPath, Einstellungen.LogPfad)
         Return tb.XMLCheck()
     End Function
 
@@ -102,10 +102,10 @@ Public Class MainForm
 #Region "Listenbox"
 
     Private Sub LoadEmpfaenger()
-        ' The grid columns are used by position throughout this form: 0 ID, 1 Firma, 2 Anrede, 3
-        ' Vorname, 4 Nachname, 5 Mobilnummer. Reordering the table columns changes what every
-        ' Cells(n) read returns.
-        dgvEmpfaenger.DataSource = INIArbeit.dataset(cmbEmpfaengerListen.SelectedItem).Tables(0)
+        ' The grid columns are used by position throughout this form, as iniEnum.Spalten numbers
+        ' them: 0 ID, 1 Firma, 2 Anrede, 3 Vorname, 4 Nachname, 5 Mobilnummer. Reordering the table
+        ' columns changes what every Cells read returns.
+        dgvEmpfaenger.DataSource = Datenbank.dataset(cmbEmpfaengerListen.SelectedItem).Tables(0)
         dgvEmpfaenger.Columns("ID").Visible = False
         lblEmpfaengercmb.Text = "bitte Empfänger ggf. mittels F5 neuladen; vorh.: " & dgvEmpfaenger.RowCount & " Empfänger"
         txtEmfaenger.Text = ""
@@ -116,21 +116,21 @@ Public Class MainForm
 #Region "Listenbox Empfangsliste"
     'Bei >neu< schreiben
     Private Sub cmbEmpfaengerListen_Aktualisieren()
-        Dim tmpSMS As String = cmbEmpfaengerListen.SelectedItem
+        Dim tmpListe As String = cmbEmpfaengerListen.SelectedItem
 
         cmbEmpfaengerListen.Items.Clear()
 
-        Dim liste As List(Of String) = INIArbeit.ListenListe
+        Dim liste As List(Of String) = Datenbank.ListenListe
 
         For Each eintrag In liste
             cmbEmpfaengerListen.Items.Add(eintrag)
         Next
         ' FindString matches by prefix and ignores case. If the previous list is gone, the
         ' selection falls back to Adressen.
-        If cmbEmpfaengerListen.FindString(tmpSMS) = -1 Then
+        If cmbEmpfaengerListen.FindString(tmpListe) = -1 Then
             cmbEmpfaengerListen.SelectedItem = iniEnum.Tabellen.Adressen.ToString
         Else
-            cmbEmpfaengerListen.SelectedItem = tmpSMS
+            cmbEmpfaengerListen.SelectedItem = tmpListe
         End If
 
     End Sub
@@ -150,7 +150,7 @@ Public Class MainForm
             If anzahl = 1 Then
                 ' Only a single selection fills the editable number field, using column 5. With no
                 ' selection the field keeps its previous text.
-                txtEmfaenger.Text = dgvEmpfaenger.SelectedRows(0).Cells(5).Value.ToString()
+                txtEmfaenger.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Mobilnummer).Value.ToString()
                 VariableMitToolStripMenuItem.Enabled = False
                 tscbVariablen.Enabled = False
                 txtEmfaenger.ReadOnly = False
@@ -181,7 +181,7 @@ Public Class MainForm
 #Region "Textbaustein"
 
     Private Sub Textbaustein_Aktualisieren()
-        Dim tb As New Textbaustein(KEY.XmlPath, KEY.LogPfad)
+        Dim tb As New Textbaustein(Einstellungen.XmlPath, Einstellungen.LogPfad)
 
         Dim tmp As String = tscbTextbausteine.SelectedItem
 
@@ -216,9 +216,9 @@ Public Class MainForm
 
         ' Up to three configured senders are offered. "Anonymous" is added only when none is set,
         ' so the combo box is never empty.
-        If KEY.Absender1 IsNot String.Empty Then cmbAbsender.Items.Add(KEY.Absender1)
-        If KEY.Absender2 IsNot String.Empty Then cmbAbsender.Items.Add(KEY.Absender2)
-        If KEY.Absender3 IsNot String.Empty Then cmbAbsender.Items.Add(KEY.Absender3)
+        If Einstellungen.Absender1 IsNot String.Empty Then cmbAbsender.Items.Add(Einstellungen.Absender1)
+        If Einstellungen.Absender2 IsNot String.Empty Then cmbAbsender.Items.Add(Einstellungen.Absender2)
+        If Einstellungen.Absender3 IsNot String.Empty Then cmbAbsender.Items.Add(Einstellungen.Absender3)
 
         If cmbAbsender.Items.Count = 0 Then
             cmbAbsender.Items.Add("Anonymous")
@@ -226,13 +226,13 @@ Public Class MainForm
 
         ' A stored value is used only if it still points inside the refilled list. A stored 3 with
         ' two senders falls back to index 0.
-        If (KEY.AusgewaehlterAbsender <> 0) And ((KEY.AusgewaehlterAbsender - 1) < cmbAbsender.Items.Count) Then
-            cmbAbsender.SelectedIndex = KEY.AusgewaehlterAbsender - 1
+        If (Einstellungen.AusgewaehlterAbsender <> 0) And ((Einstellungen.AusgewaehlterAbsender - 1) < cmbAbsender.Items.Count) Then
+            cmbAbsender.SelectedIndex = Einstellungen.AusgewaehlterAbsender - 1
         Else
             cmbAbsender.SelectedIndex = 0
         End If
 
-        cbAbsender.Checked = KEY.AbsenderAktiv
+        cbAbsender.Checked = Einstellungen.AbsenderAktiv
 
     End Sub
 #End Region
@@ -251,7 +251,7 @@ Public Class MainForm
             lblPartnerWebadr.Text = IniPartner.Website
         End If
 
-        Dim logoladen As New LogoLaden(IniPartner.OrdnerPfad, KEY.LogPfad)
+        Dim logoladen As New LogoLaden(IniPartner.OrdnerPfad, Einstellungen.LogPfad)
         pbPartner.Image = logoladen.LogoDatei
 
     End Sub
@@ -260,7 +260,7 @@ Public Class MainForm
 
     Private Sub einstellungenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Einstellungen öffnen 
-        Dim EFR = New ErweitertForm(KEY.DateiPfad, IniPartner.DateiPfad, KEY.LogPfad)
+        Dim EFR = New ErweitertForm(Einstellungen.DateiPfad, IniPartner.DateiPfad, Einstellungen.LogPfad)
         EFR.ShowDialog()
         'Listenbox aktualisieren ggf. neue Liste benennen
         cmbEmpfaengerListen_Aktualisieren()
@@ -272,7 +272,7 @@ Public Class MainForm
     End Sub
 
     Private Sub listeBearbeitenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListenBearbeitenToolStripMenuItem.Click
-        Dim lb As New ListenBearbeiten(KEY.DateiPfad, KEY.LogPfad)
+        Dim lb As New ListenBearbeiten(Einstellungen.DateiPfad, Einstellungen.LogPfad)
         lb.ShowDialog()
         'Listenbox aktualisieren & ggf. neue Liste benennen
         cmbEmpfaengerListen_Aktualisieren()
@@ -282,7 +282,7 @@ Public Class MainForm
     End Sub
 
     Private Sub NeuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NeuToolStripMenuItem.Click
-        Dim er As New EmpfaengerErstellen(KEY.DateiPfad, KEY.LogPfad) With {.Tabelle = cmbEmpfaengerListen.SelectedItem}
+        Dim er As New EmpfaengerErstellen(Einstellungen.DateiPfad, Einstellungen.LogPfad) With {.Tabelle = cmbEmpfaengerListen.SelectedItem}
 
         er.ShowDialog()
         'Abrufen der DataGridView der Einträge
@@ -290,7 +290,7 @@ Public Class MainForm
     End Sub
 
     Private Sub EmpfängerHinzufügenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmpfängerHinzufügenToolStripMenuItem.Click
-        Dim er As New EmpfaengerErstellen(KEY.DateiPfad, KEY.LogPfad) With {.Tabelle = cmbEmpfaengerListen.SelectedItem}
+        Dim er As New EmpfaengerErstellen(Einstellungen.DateiPfad, Einstellungen.LogPfad) With {.Tabelle = cmbEmpfaengerListen.SelectedItem}
 
         er.ShowDialog()
         'Abrufen der DataGridView der Einträge
@@ -300,16 +300,16 @@ Public Class MainForm
     Private Sub ÄndernToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÄndernToolStripMenuItem.Click
         Try
             If dgvEmpfaenger.SelectedRows.Count > 0 Then
-                Dim ner As New EmpfaengerAendern(KEY.DateiPfad, KEY.LogPfad)
-                ner.txtFirma.Text = dgvEmpfaenger.SelectedRows(0).Cells(1).Value.ToString
-                ner.txtAnrede.Text = dgvEmpfaenger.SelectedRows(0).Cells(2).Value.ToString
-                ner.txtVorname.Text = dgvEmpfaenger.SelectedRows(0).Cells(3).Value.ToString
-                ner.txtNachname.Text = dgvEmpfaenger.SelectedRows(0).Cells(4).Value.ToString
-                ner.txtMobilnummer.Text = dgvEmpfaenger.SelectedRows(0).Cells(5).Value.ToString
+                Dim ner As New EmpfaengerAendern(Einstellungen.DateiPfad, Einstellungen.LogPfad)
+                ner.txtFirma.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Firma).Value.ToString
+                ner.txtAnrede.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Anrede).Value.ToString
+                ner.txtVorname.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Vorname).Value.ToString
+                ner.txtNachname.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Nachname).Value.ToString
+                ner.txtMobilnummer.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Mobilnummer).Value.ToString
                 ner.btSpeichern.Enabled = False
                 ' The record is identified by the hidden ID in column 0, together with the
                 ' currently selected list.
-                ner.RecordId = dgvEmpfaenger.SelectedRows(0).Cells(0).Value.ToString
+                ner.RecordId = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Id).Value.ToString
                 ner.Tabelle = cmbEmpfaengerListen.SelectedItem
                 ner.ShowDialog()
 
@@ -324,14 +324,14 @@ Public Class MainForm
     Private Sub EmpfängerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmpfängerToolStripMenuItem.Click
 
         If dgvEmpfaenger.SelectedRows.Count > 0 Then
-            Dim ner As New EmpfaengerAendern(KEY.DateiPfad, KEY.LogPfad)
-            ner.txtFirma.Text = dgvEmpfaenger.SelectedRows(0).Cells(1).Value.ToString
-            ner.txtAnrede.Text = dgvEmpfaenger.SelectedRows(0).Cells(2).Value.ToString
-            ner.txtVorname.Text = dgvEmpfaenger.SelectedRows(0).Cells(3).Value.ToString
-            ner.txtNachname.Text = dgvEmpfaenger.SelectedRows(0).Cells(4).Value.ToString
-            ner.txtMobilnummer.Text = dgvEmpfaenger.SelectedRows(0).Cells(5).Value.ToString
+            Dim ner As New EmpfaengerAendern(Einstellungen.DateiPfad, Einstellungen.LogPfad)
+            ner.txtFirma.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Firma).Value.ToString
+            ner.txtAnrede.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Anrede).Value.ToString
+            ner.txtVorname.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Vorname).Value.ToString
+            ner.txtNachname.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Nachname).Value.ToString
+            ner.txtMobilnummer.Text = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Mobilnummer).Value.ToString
             ner.btSpeichern.Enabled = False
-            ner.RecordId = dgvEmpfaenger.SelectedRows(0).Cells(0).Value.ToString
+            ner.RecordId = dgvEmpfaenger.SelectedRows(0).Cells(iniEnum.Spalten.Id).Value.ToString
             ner.Tabelle = cmbEmpfaengerListen.SelectedItem
             ner.ShowDialog()
         End If
@@ -348,17 +348,17 @@ Public Class MainForm
             ' A fresh array is created after each row is added, so each list entry keeps its own
             ' values instead of all entries sharing one array.
             For Each row In dgvEmpfaenger.SelectedRows
-                str(0) = row.Cells(0).Value.ToString
-                str(1) = row.Cells(1).Value.ToString
-                str(2) = row.Cells(2).Value.ToString
-                str(3) = row.Cells(3).Value.ToString
-                str(4) = row.Cells(4).Value.ToString
-                str(5) = row.Cells(5).Value.ToString
+                str(iniEnum.Spalten.Id) = row.Cells(iniEnum.Spalten.Id).Value.ToString
+                str(iniEnum.Spalten.Firma) = row.Cells(iniEnum.Spalten.Firma).Value.ToString
+                str(iniEnum.Spalten.Anrede) = row.Cells(iniEnum.Spalten.Anrede).Value.ToString
+                str(iniEnum.Spalten.Vorname) = row.Cells(iniEnum.Spalten.Vorname).Value.ToString
+                str(iniEnum.Spalten.Nachname) = row.Cells(iniEnum.Spalten.Nachname).Value.ToString
+                str(iniEnum.Spalten.Mobilnummer) = row.Cells(iniEnum.Spalten.Mobilnummer).Value.ToString
                 liste.Add(str)
                 str = New String() {"", "", "", "", "", ""}
             Next
 
-            Dim lw As New ListeWaehlen(liste, KEY.DateiPfad, KEY.LogPfad, "")
+            Dim lw As New ListeWaehlen(liste, Einstellungen.DateiPfad, Einstellungen.LogPfad, "")
 
             lw.ShowDialog()
 
@@ -377,12 +377,12 @@ Public Class MainForm
 
             Dim str As String() = {"", "", "", "", "", ""}
             For Each row In dgvEmpfaenger.SelectedRows
-                str(0) = row.Cells(0).Value.ToString
-                str(1) = row.Cells(1).Value.ToString
-                str(2) = row.Cells(2).Value.ToString
-                str(3) = row.Cells(3).Value.ToString
-                str(4) = row.Cells(4).Value.ToString
-                str(5) = row.Cells(5).Value.ToString
+                str(iniEnum.Spalten.Id) = row.Cells(iniEnum.Spalten.Id).Value.ToString
+                str(iniEnum.Spalten.Firma) = row.Cells(iniEnum.Spalten.Firma).Value.ToString
+                str(iniEnum.Spalten.Anrede) = row.Cells(iniEnum.Spalten.Anrede).Value.ToString
+                str(iniEnum.Spalten.Vorname) = row.Cells(iniEnum.Spalten.Vorname).Value.ToString
+                str(iniEnum.Spalten.Nachname) = row.Cells(iniEnum.Spalten.Nachname).Value.ToString
+                str(iniEnum.Spalten.Mobilnummer) = row.Cells(iniEnum.Spalten.Mobilnummer).Value.ToString
                 liste.Add(str)
                 str = New String() {"", "", "", "", "", ""}
             Next
@@ -390,7 +390,7 @@ Public Class MainForm
 
             ' The only difference from the copy handler is that the current list name is passed
             ' here instead of an empty string.
-            Dim lw As New ListeWaehlen(liste, KEY.DateiPfad, KEY.LogPfad, cmbEmpfaengerListen.SelectedItem)
+            Dim lw As New ListeWaehlen(liste, Einstellungen.DateiPfad, Einstellungen.LogPfad, cmbEmpfaengerListen.SelectedItem)
 
             lw.ShowDialog()
 
@@ -422,7 +422,7 @@ Public Class MainForm
 #Region "Datei Importieren"
 
     Private Sub buttonCsvImportDialogOeffnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListenImportierenToolStripMenuItem.Click
-        Dim ci As New CsvImport(KEY.DateiPfad, KEY.LogPfad)
+        Dim ci As New CsvImport(Einstellungen.DateiPfad, Einstellungen.LogPfad)
         ci.ShowDialog()
         'Listenbox aktualisieren & ggf. neue Liste benennen
         cmbEmpfaengerListen_Aktualisieren()
@@ -532,7 +532,7 @@ Public Class MainForm
         If e.KeyCode = Keys.Enter AndAlso tscbTextbausteine.SelectedItem IsNot Nothing Then
             Dim sp As Integer = txtNachricht.SelectionStart
 
-            Dim tb As New Textbaustein(KEY.XmlPath, KEY.LogPfad)
+            Dim tb As New Textbaustein(Einstellungen.XmlPath, Einstellungen.LogPfad)
             Dim str As String = tb.Text(tscbTextbausteine.SelectedItem.Split("|")(1))
 
             txtNachricht.Text = txtNachricht.Text.Insert(sp, str)
@@ -597,7 +597,7 @@ Public Class MainForm
             ' Every selected row is deleted by its ID in column 0, not just one. The grid is
             ' reloaded only after the loop.
             For Each row In dgvEmpfaenger.SelectedRows
-                INIArbeit.EmpfaengerLoeschen(cmbEmpfaengerListen.SelectedItem, row.Cells(0).Value.ToString)
+                Datenbank.EmpfaengerLoeschen(cmbEmpfaengerListen.SelectedItem, row.Cells(iniEnum.Spalten.Id).Value.ToString)
             Next row
             LoadEmpfaenger()
         End If
@@ -608,7 +608,7 @@ Public Class MainForm
         For Each row In dgvEmpfaenger.SelectedRows
             ' Columns 1 to 5 are passed without the ID, so each selected row becomes a new record
             ' in the same list.
-            INIArbeit.EmpfaengerErstellen(cmbEmpfaengerListen.SelectedItem.ToString, row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString)
+            Datenbank.EmpfaengerErstellen(cmbEmpfaengerListen.SelectedItem.ToString, row.Cells(iniEnum.Spalten.Firma).Value.ToString, row.Cells(iniEnum.Spalten.Anrede).Value.ToString, row.Cells(iniEnum.Spalten.Vorname).Value.ToString, row.Cells(iniEnum.Spalten.Nachname).Value.ToString, row.Cells(iniEnum.Spalten.Mobilnummer).Value.ToString)
 
         Next row
         LoadEmpfaenger()
@@ -642,7 +642,7 @@ Public Class MainForm
 
         Dim sms As New TorreLix.Send2.Sms
 
-        'Limit abrufen und rótrurn in int
+        'Limit abrufen und return als Integer
         Dim klimit As Integer = KontostandAbrufen()
 
         ' A multi-row selection is recognised only by the warning text that the SelectionChanged
@@ -654,19 +654,19 @@ Public Class MainForm
             If klimit >= dgvEmpfaenger.SelectedRows.Count Then
                 For Each row In dgvEmpfaenger.SelectedRows
                     'Empfänger ziehen und checken
-                    empfaenger = row.Cells(5).Value.ToString
+                    empfaenger = row.Cells(iniEnum.Spalten.Mobilnummer).Value.ToString
 
                     empfaenger = RufnummerEinarbeiten(empfaenger)
                     If empfaenger IsNot String.Empty Then
                         'Empfängern Einträge/Platzhalter tauschen und nachricht festlegen
-                        nachricht = NachrichtBelegen(row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString)
+                        nachricht = NachrichtBelegen(row.Cells(iniEnum.Spalten.Firma).Value.ToString, row.Cells(iniEnum.Spalten.Anrede).Value.ToString, row.Cells(iniEnum.Spalten.Vorname).Value.ToString, row.Cells(iniEnum.Spalten.Nachname).Value.ToString, row.Cells(iniEnum.Spalten.Mobilnummer).Value.ToString)
 
                         sms.TorrelixProduct = 0
                         sms.ResponseMailaddress = ""
                         ' The send time is joined from the pickers' displayed text, so its format
                         ' follows the Short date and Time formats of the current culture, not the
                         ' pattern shown in Label3.
-                        Dim senden As String = sms.SendSingle(KEY.User, KEY.Password, nachricht, empfaenger, TorreLix.Send2.Sms.SmsTypeEnum.GoldPlus, de_absender, dtpDatum.Text & " " & dtpUhrzeit.Text)
+                        Dim senden As String = sms.SendSingle(Einstellungen.User, Einstellungen.Password, nachricht, empfaenger, TorreLix.Send2.Sms.SmsTypeEnum.GoldPlus, de_absender, dtpDatum.Text & " " & dtpUhrzeit.Text)
 
                         ' The reply is read as "code|text". Only a reply starting with "0" counts
                         ' as sent, and only then is split(1) read. Any other reply is an error code,
@@ -686,7 +686,7 @@ Public Class MainForm
                             tools.Logger.Logschreiben("> " & empfaenger & " < - " & response & " - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
                         End If
                     Else
-                        tools.Logger.Logschreiben("> " & row.Cells(5).Value.ToString & " <" & " fehlerhafte Rufnummer - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
+                        tools.Logger.Logschreiben("> " & row.Cells(iniEnum.Spalten.Mobilnummer).Value.ToString & " <" & " fehlerhafte Rufnummer - " & Environment.MachineName & " - " & Environment.UserName & " - " & Application.ProductVersion)
                     End If
                 Next row
             Else
@@ -705,7 +705,7 @@ Public Class MainForm
                     sms.TorrelixProduct = 0
                     sms.ResponseMailaddress = ""
 
-                    Dim senden As String = sms.SendSingle(KEY.User, KEY.Password, nachricht, empfaenger, TorreLix.Send2.Sms.SmsTypeEnum.GoldPlus, de_absender, dtpDatum.Text & " " & dtpUhrzeit.Text)
+                    Dim senden As String = sms.SendSingle(Einstellungen.User, Einstellungen.Password, nachricht, empfaenger, TorreLix.Send2.Sms.SmsTypeEnum.GoldPlus, de_absender, dtpDatum.Text & " " & dtpUhrzeit.Text)
 
                     Dim split As String() = senden.Split({"|"c})
                     If senden.StartsWith("0") Then
@@ -752,7 +752,7 @@ Public Class MainForm
         Dim sms As New TorreLix.Send2.Sms
         ' The reply is read as "code|limit". Any non-zero code, or a reply without a second part,
         ' returns 0, which blocks every send in SMSsenden.
-        Dim gl As String = sms.GetAccountLimit(KEY.User, KEY.Password)
+        Dim gl As String = sms.GetAccountLimit(Einstellungen.User, Einstellungen.Password)
         Dim split() As String = gl.Split(New Char() {"|"c}) ' split accountlimit
 
         'Limit anzeigen und zurückgeben
@@ -782,7 +782,7 @@ Public Class MainForm
 
     Private Sub pbErweitert_Click(sender As Object, e As EventArgs) Handles pbErweitert.Click
         ' Einstellungen öffnen 
-        Dim EFR = New ErweitertForm(KEY.DateiPfad, IniPartner.DateiPfad, KEY.LogPfad)
+        Dim EFR = New ErweitertForm(Einstellungen.DateiPfad, IniPartner.DateiPfad, Einstellungen.LogPfad)
         EFR.ShowDialog()
         'Listenbox aktualisieren ggf. neue Liste benennen
         cmbEmpfaengerListen_Aktualisieren()
@@ -812,28 +812,28 @@ Public Class MainForm
     ''' An empty result means the number was rejected. Both send branches check for this and log the
     ''' original text instead of sending.
     ''' </summary>
-    Private Function RufnummerEinarbeiten(ByVal partieren As String) As String
+    Private Function RufnummerEinarbeiten(ByVal rufnummer As String) As String
 
-        Dim receptNumberOut As String
+        Dim ergebnis As String
         Dim clean As String = ""
 
         Dim checker As String = "+0123456789"
 
         ' A German 017x mobile number gets the country code in place of its leading 0.
-        If partieren.StartsWith("017") Then
+        If rufnummer.StartsWith("017") Then
 
-            partieren = "+49" & partieren.Substring(1)
+            rufnummer = "+49" & rufnummer.Substring(1)
 
         End If
 
-        If partieren.Contains(".") Then
-            partieren = partieren.Replace(".", "")
+        If rufnummer.Contains(".") Then
+            rufnummer = rufnummer.Replace(".", "")
 
         End If
 
         ' Only "+" and digits survive. Spaces, slashes, brackets and hyphens allowed by the input
         ' filter are dropped here.
-        For Each c As Char In partieren
+        For Each c As Char In rufnummer
 
             If checker.Contains(c) Then
                 clean &= c
@@ -856,11 +856,11 @@ Public Class MainForm
 
 ok:
         If Not clean.StartsWith("0") AndAlso Not clean.StartsWith("+") Then
-            receptNumberOut = String.Empty
+            ergebnis = String.Empty
         Else
-            receptNumberOut = clean
+            ergebnis = clean
         End If
-        Return receptNumberOut
+        Return ergebnis
 
     End Function
 #End Region
