@@ -27,7 +27,7 @@ Public Class RegelnTests
 
         ' Both stored forms of the data folder, with and without the backslash, give the same paths.
         For Each ordner As String In {u.Daten, u.Daten & "\"}
-            ini.VerzeicnisPfad = ordner
+            ini.VerzeichnisPfad = ordner
             Assert.Equal({u.Daten & "\sms-ware.db2", u.Daten & "\log\", u.Daten & "\LastUpdate.xml", u.Daten & "\offlineData.lzd"}, {ini.DBPfad, ini.LogPfad, ini.XmlPath, ini.LizenzPfad})
         Next
     End Sub

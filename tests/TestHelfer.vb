@@ -101,7 +101,7 @@ Public Class Umgebung
     Public Sub New(Optional ByVal Guthaben As Integer = 20)
         Directory.CreateDirectory(Daten)
         Dim ini As New torrelix.IniSettings(Me.Ini, Ordner & "\")
-        ini.VerzeicnisPfad = Daten
+        ini.VerzeichnisPfad = Daten
         ini.User = "anna"
         ini.Password = "geheim"
         LogPfad = ini.LogPfad

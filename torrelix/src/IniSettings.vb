@@ -17,30 +17,31 @@ Public Class IniSettings
         'Setzt den Pfadspeicher für die Logdatei
         Logger.LogPfadFestlegen(Logpath)
         ' The path must be set before CreateIni runs, because every reader and writer, including
-        ' the VerzeicnisPfad read inside CreateIni, goes through _DateiPfad.
+        ' the VerzeichnisPfad read inside CreateIni, goes through _DateiPfad.
         _DateiPfad = IniSystem
         ' The Boolean result is ignored here. A failure to create the folder or file shows only in
         ' the log, and the object is still constructed.
         CreateIni(_DateiPfad)
     End Sub
 
-#Region "Allgemeine Readröders"
+#Region "Allgemeine Reader"
 
     ''' <summary>
     '''   Methode zum Lesen und schreiben von int-Values
     ''' </summary>
-    ''' <param name="e">Get- or Set-Mode</param>
-    ''' <param name="o">Header der Iniencheyvaluevalues</param>
-    ''' <param name="v">Key der Iniencheyvaluevalues</param>
+    ''' <param name="mode">Get- or Set-Mode</param>
+    ''' <param name="header">Header des Ini-Eintrags</param>
+    ''' <param name="key">Key des Ini-Eintrags</param>
+    ''' <param name="wert">Wert, der im Set-Mode geschrieben wird</param>
     ''' <returns>gewünschte integer-Value</returns>
-    Private Function Rdr_int(ByVal e As eGetSetMode, ByVal o As Header, _
-                             ByVal u As SystemKey, Optional ByVal v As Integer = 0) As Integer
+    Private Function Rdr_int(ByVal mode As eGetSetMode, ByVal header As Header, _
+                             ByVal key As SystemKey, Optional ByVal wert As Integer = 0) As Integer
         Try
-            Select Case e
+            Select Case mode
                 Case eGetSetMode.GetMode
                     ' A missing key yields eMustExist, which is not numeric and so falls through
                     ' to 0.
-                    Dim tmp As String = Utility.INI_Read(o.ToString, u.ToString, eMustExist, _DateiPfad)
+                    Dim tmp As String = Utility.INI_Read(header.ToString, key.ToString, eMustExist, _DateiPfad)
                     If IsNumeric(tmp) Then
                         ' IsNumeric also accepts values that Integer.Parse rejects, such as
                         ' decimals or numbers beyond the Integer range. The exception is caught
@@ -55,7 +56,7 @@ Public Class IniSettings
                         End Select
                     End If
                 Case eGetSetMode.SetMode
-                    Utility.INI_Write(o.ToString, u.ToString, v.ToString, _DateiPfad)
+                    Utility.INI_Write(header.ToString, key.ToString, wert.ToString, _DateiPfad)
                     ' In set mode the return value carries no meaning, and callers discard it.
                     Return 0
                 Case Else
@@ -72,19 +73,20 @@ Public Class IniSettings
     ''' <summary>
     '''   Methode zum Lesen und schreiben von string-Values
     ''' </summary>
-    ''' <param name="e">Get- or Set-Mode</param>
-    ''' <param name="o">Header der Iniencheyvaluevalues</param>
-    ''' <param name="v">Key der Iniencheyvaluevalues</param>
+    ''' <param name="mode">Get- or Set-Mode</param>
+    ''' <param name="header">Header des Ini-Eintrags</param>
+    ''' <param name="key">Key des Ini-Eintrags</param>
+    ''' <param name="wert">Wert, der im Set-Mode geschrieben wird</param>
     ''' <returns>gewünschte string-Value</returns>
-    Private Function Rdr_str(ByVal e As eGetSetMode, ByVal o As Header, _
-                             ByVal u As SystemKey, Optional ByVal v As String = "") As String
-        Select Case e
+    Private Function Rdr_str(ByVal mode As eGetSetMode, ByVal header As Header, _
+                             ByVal key As SystemKey, Optional ByVal wert As String = "") As String
+        Select Case mode
             Case eGetSetMode.GetMode
                 ' Values are trimmed on read but written unchanged, so surrounding spaces are lost
                 ' on the next read.
-                Return Utility.INI_Read(o.ToString, u.ToString, "", _DateiPfad).Trim
+                Return Utility.INI_Read(header.ToString, key.ToString, "", _DateiPfad).Trim
             Case eGetSetMode.SetMode
-                Utility.INI_Write(o.ToString, u.ToString, v, _DateiPfad)
+                Utility.INI_Write(header.ToString, key.ToString, wert, _DateiPfad)
                 Return vbNullString
             Case Else
                 Return vbNullString
@@ -94,17 +96,18 @@ Public Class IniSettings
     ''' <summary>
     '''   Methode zum Lesen und schreiben von bool-Values
     ''' </summary>
-    ''' <param name="e">Get- or Set-Mode</param>
-    ''' <param name="o">Header der Iniencheyvaluevalues</param>
-    ''' <param name="v">Key der Iniencheyvaluevalues</param>
+    ''' <param name="mode">Get- or Set-Mode</param>
+    ''' <param name="header">Header des Ini-Eintrags</param>
+    ''' <param name="key">Key des Ini-Eintrags</param>
+    ''' <param name="wert">Wert, der im Set-Mode geschrieben wird</param>
     ''' <returns>gewünschte bool-Value</returns>
-    Private Function Rdr_bool(ByVal e As eGetSetMode, ByVal o As Header, _
-                              ByVal u As SystemKey, Optional ByVal v As Boolean = False) As Boolean
-        Select Case e
+    Private Function Rdr_bool(ByVal mode As eGetSetMode, ByVal header As Header, _
+                              ByVal key As SystemKey, Optional ByVal wert As Boolean = False) As Boolean
+        Select Case mode
             Case eGetSetMode.GetMode
                 ' Only "true" (any case) and "1" count as True. Empty, missing or any other value
                 ' reads as False.
-                Select Case Utility.INI_Read(o.ToString, u.ToString, "false", _DateiPfad).ToLower
+                Select Case Utility.INI_Read(header.ToString, key.ToString, "false", _DateiPfad).ToLower
                     Case Is = ""
                         Return False
                     Case Is = "false"
@@ -121,24 +124,24 @@ Public Class IniSettings
             Case eGetSetMode.SetMode
                 ' Boolean.ToString writes "True" or "False". The lowercase comparison above reads
                 ' both back correctly.
-                Utility.INI_Write(o.ToString, u.ToString, v.ToString, _DateiPfad)
+                Utility.INI_Write(header.ToString, key.ToString, wert.ToString, _DateiPfad)
                 Return False
             Case Else
                 Return False
         End Select
     End Function
 
-    Private Function Rdr_String_Crypted(ByVal e As eGetSetMode, ByVal o As Header, _
-                                        ByVal u As SystemKey, Optional ByVal v As String = "") As String
-        Select Case e
+    Private Function Rdr_String_Crypted(ByVal mode As eGetSetMode, ByVal header As Header, _
+                                        ByVal key As SystemKey, Optional ByVal wert As String = "") As String
+        Select Case mode
             Case eGetSetMode.GetMode
                 ' The stored text is trimmed before decryption, so the INI only ever holds the
                 ' encrypted form.
-                Return Utility.DeCryptNew(Utility.INI_Read(o.ToString, u.ToString, "", _DateiPfad).Trim)
+                Return Utility.DeCryptNew(Utility.INI_Read(header.ToString, key.ToString, "", _DateiPfad).Trim)
             Case eGetSetMode.SetMode
                 ' The plain value is encrypted before writing, and Password and ProxyPw depend on
                 ' this pair staying symmetric.
-                Utility.INI_Write(o.ToString, u.ToString, Utility.CryptNew(v), _DateiPfad)
+                Utility.INI_Write(header.ToString, key.ToString, Utility.CryptNew(wert), _DateiPfad)
                 Return vbNullString
             Case Else
                 Return vbNullString
@@ -147,7 +150,7 @@ Public Class IniSettings
 
 #End Region
 
-#Region "Standardinienhalt"
+#Region "Standard-Ini-Inhalt"
 
     Public ReadOnly Property DBPfad() As String
         Get
@@ -155,8 +158,8 @@ Public Class IniSettings
             ' missing, so the reread below always ends in a separator. For example, "C:\Daten" is
             ' stored as "C:\Daten\" and gives "C:\Daten\sms-ware.db2". An empty setting becomes
             ' "\", and the file name is appended to that.
-            If Not VerzeicnisPfad.EndsWith("\") Then
-                VerzeicnisPfad &= "\"
+            If Not VerzeichnisPfad.EndsWith("\") Then
+                VerzeichnisPfad &= "\"
             End If
             Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad) & "sms-ware.db2"
         End Get
@@ -166,16 +169,16 @@ Public Class IniSettings
     ''' </summary>
     Public ReadOnly Property LogPfad() As String
         Get
-            If Not VerzeicnisPfad.EndsWith("\") Then
-                VerzeicnisPfad &= "\"
+            If Not VerzeichnisPfad.EndsWith("\") Then
+                VerzeichnisPfad &= "\"
             End If
             Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad) & "log\"
         End Get
     End Property
     Public ReadOnly Property XmlPath() As String
         Get
-            If Not VerzeicnisPfad.EndsWith("\") Then
-                VerzeicnisPfad &= "\"
+            If Not VerzeichnisPfad.EndsWith("\") Then
+                VerzeichnisPfad &= "\"
             End If
             Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad) & "LastUpdate.xml"
         End Get
@@ -302,7 +305,7 @@ Public Class IniSettings
             Rdr_int(eGetSetMode.SetMode, Header.Absender, SystemKey.AusgewaehlterAbsender, value)
         End Set
     End Property
-    Public Property VerzeicnisPfad() As String
+    Public Property VerzeichnisPfad() As String
         Get
             Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad)
         End Get
@@ -312,13 +315,13 @@ Public Class IniSettings
     End Property
 
     ''' <summary>
-    ''' Like the other path properties, this may rewrite VerzeicnisPfad in the INI as a side effect
+    ''' Like the other path properties, this may rewrite VerzeichnisPfad in the INI as a side effect
     ''' of reading it.
     ''' </summary>
     Public ReadOnly Property LizenzPfad() As String
         Get
-            If Not VerzeicnisPfad.EndsWith("\") Then
-                VerzeicnisPfad &= "\"
+            If Not VerzeichnisPfad.EndsWith("\") Then
+                VerzeichnisPfad &= "\"
             End If
             Return Rdr_str(eGetSetMode.GetMode, Header.System, SystemKey.VerzeichnisPfad) & "offlineData.lzd"
         End Get
@@ -388,14 +391,14 @@ Public Class IniSettings
             ' This removes the trailing backslash and saves that form, while the path properties
             ' add it back. The stored form therefore alternates between the two, and both forms
             ' must stay valid.
-            If VerzeicnisPfad.EndsWith("\") Then
-                VerzeicnisPfad = VerzeicnisPfad.Substring(0, VerzeicnisPfad.Length - 1)
+            If VerzeichnisPfad.EndsWith("\") Then
+                VerzeichnisPfad = VerzeichnisPfad.Substring(0, VerzeichnisPfad.Length - 1)
             End If
-            ' An empty VerzeicnisPfad does not exist as a directory, so CreateDirectory throws,
+            ' An empty VerzeichnisPfad does not exist as a directory, so CreateDirectory throws,
             ' and the method logs the error and returns False.
-            If Not Directory.Exists(VerzeicnisPfad) Then 'das Verzeichnis existiert noch nicht
+            If Not Directory.Exists(VerzeichnisPfad) Then 'das Verzeichnis existiert noch nicht
                 Try
-                    Directory.CreateDirectory(VerzeicnisPfad) 'versuch zu erstellen, falls verzeichnis in Ini-Datei gelöscht wurde
+                    Directory.CreateDirectory(VerzeichnisPfad) 'versuch zu erstellen, falls verzeichnis in Ini-Datei gelöscht wurde
                 Catch ex As Exception
                     Logger.Logschreiben("Fehler bei der Erstellung des Benutzer-Verzeichnisses")
                     Return False

@@ -97,7 +97,7 @@ Public Class SmtpConfig
     End Select
   End Function
 
-  Private Function GetSetStringCryped(ByVal System_Mode As iniEnum.eGetSetMode, ByVal Header As iniEnum.Header, ByVal Key As iniEnum.SystemKey, Optional ByVal SetValue As String = "") As String
+  Private Function GetSetStringCrypted(ByVal System_Mode As iniEnum.eGetSetMode, ByVal Header As iniEnum.Header, ByVal Key As iniEnum.SystemKey, Optional ByVal SetValue As String = "") As String
     Select Case System_Mode
       Case iniEnum.eGetSetMode.GetMode
         ' The stored text must be CryptNew output, since every read passes the trimmed value
@@ -138,10 +138,10 @@ Public Class SmtpConfig
   End Property
   Public Property Passwort() As String
     Get
-      Return GetSetStringCryped(iniEnum.eGetSetMode.GetMode, iniEnum.Header.SMTP, iniEnum.SystemKey.SmtpPasswort)
+      Return GetSetStringCrypted(iniEnum.eGetSetMode.GetMode, iniEnum.Header.SMTP, iniEnum.SystemKey.SmtpPasswort)
     End Get
     Set(ByVal value As String)
-      GetSetStringCryped(iniEnum.eGetSetMode.SetMode, iniEnum.Header.SMTP, iniEnum.SystemKey.SmtpPasswort, value)
+      GetSetStringCrypted(iniEnum.eGetSetMode.SetMode, iniEnum.Header.SMTP, iniEnum.SystemKey.SmtpPasswort, value)
     End Set
   End Property
 
