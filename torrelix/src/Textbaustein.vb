@@ -32,7 +32,7 @@ Public Class Textbaustein
                             ' ReadElementString skips whitespace and reads the next element, so
                             ' Name must be the first child.
                             If Reader.MoveToFirstAttribute Then
-                                ID &= Reader.Value.ToString
+                                ID &= Reader.Value
                                 If Reader.Read Then
                                     Vorlagen.Add(Reader.ReadElementString & New String(" "c, 150) & ID)
                                 End If
@@ -63,7 +63,7 @@ Public Class Textbaustein
 
                     If xmlRead.IsStartElement AndAlso xmlRead.Name = "Vorlage" Then
                         If xmlRead.MoveToFirstAttribute = True Then
-                            If xmlRead.Value.ToString = ID Then
+                            If xmlRead.Value = ID Then
                                 While xmlRead.Read
                                     If xmlRead.IsStartElement And xmlRead.Name = "Text" Then
                                         Ergebnis = xmlRead.ReadElementString
@@ -118,13 +118,9 @@ Public Class Textbaustein
 
             Dim NeueID As Integer = NaechsteFreieID()
 
-            Dim IDliste As String = ""
-
-            IDliste = "vorlagen"
-
             ' The new Vorlage is first appended at the end of the root, then moved below so the
             ' file stays sorted by ID.
-            Using writer As XmlWriter = oXml.SelectSingleNode(IDliste).CreateNavigator.AppendChild
+            Using writer As XmlWriter = oXml.SelectSingleNode("vorlagen").CreateNavigator.AppendChild
                 writer.WriteStartElement("Vorlage")
                 writer.WriteAttributeString("ID", NeueID.ToString)
                 writer.WriteElementString("Name", Name)
@@ -136,20 +132,20 @@ Public Class Textbaustein
             'Liste Durchgehen und gucken ob das erste vorkommen von ID > als die der neuen Vorlage ist
             'Node Before lege diese neue Vorlage vor der alten Vorlage
             'Wenn die kein ID hat die größer als die neue ist, füge NewNode nach letzer node mit kleinerer ID als die der neuen Vorlage
-            Dim BindNew As XmlNode = oXml.SelectSingleNode("vorlagen")
-            Dim Childs As XmlNode
+            Dim Wurzel As XmlNode = oXml.SelectSingleNode("vorlagen")
+            Dim NeuerKnoten As XmlNode
             Dim Before As Integer = 0
 
             ' Liste() reads the file on disk, which does not contain the new node yet. The loop
             ' therefore sees only the older templates.
             For Each Zeile As String In Liste()
                 If Integer.Parse(Zeile.Split("|")(1)) > NeueID Then
-                    Childs = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & NeueID & "']")
-                    Dim BindChild = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & Zeile.Split("|")(1) & "']")
+                    NeuerKnoten = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & NeueID & "']")
+                    Dim Nachfolger = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & Zeile.Split("|")(1) & "']")
                     ' InsertBefore moves the node, because a node already in the tree is removed
                     ' first. For example, with IDs 0, 1 and 3 the new ID is 2, and it goes before
                     ' 3.
-                    BindNew.InsertBefore(Childs, BindChild)
+                    Wurzel.InsertBefore(NeuerKnoten, Nachfolger)
                     oXml.Save(_file)
                     Return True
                 Else
@@ -158,9 +154,9 @@ Public Class Textbaustein
             Next
             ' No larger ID exists, so the node goes after the last ID seen. If no template exists,
             ' the reference node is Nothing and InsertAfter puts the node first.
-            Childs = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & NeueID & "']")
-            Dim Bind = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & Before & "']")
-            BindNew.InsertAfter(Childs, Bind)
+            NeuerKnoten = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & NeueID & "']")
+            Dim Vorgaenger = oXml.SelectSingleNode("vorlagen/Vorlage[@ID='" & Before & "']")
+            Wurzel.InsertAfter(NeuerKnoten, Vorgaenger)
             oXml.Save(_file)
             Return True
         Catch ex As Exception
@@ -233,17 +229,17 @@ Public Class Textbaustein
                 element1.SetAttribute("ID", "0")
                 doc.DocumentElement.PrependChild(element1)
 
-                Dim Subnoada As XmlElement = doc.CreateElement("Name")
-                Dim Subnoadb As XmlElement = doc.CreateElement("Text")
+                Dim NameKnoten As XmlElement = doc.CreateElement("Name")
+                Dim TextKnoten As XmlElement = doc.CreateElement("Text")
 
                 Dim Textname As XmlText = doc.CreateTextNode("Leere Vorlage")
                 Dim Textdaten As XmlText = doc.CreateTextNode("Leere Vorlage")
 
-                element1.AppendChild(Subnoada)
-                element1.AppendChild(Subnoadb)
+                element1.AppendChild(NameKnoten)
+                element1.AppendChild(TextKnoten)
 
-                Subnoada.AppendChild(Textname)
-                Subnoadb.AppendChild(Textdaten)
+                NameKnoten.AppendChild(Textname)
+                TextKnoten.AppendChild(Textdaten)
                 doc.Save(_file)
                 Return True
             Catch ex2 As Exception
