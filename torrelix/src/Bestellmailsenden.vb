@@ -160,19 +160,19 @@ Partial Public Class Bestellmailsenden
         Get
             ' Reading this property sends the mail. Every read downloads nothing but rereads
             ' the templates and SMTP settings and sends again.
-            Return SendB(MailKind.Partner)
+            Return SendBestellmail(MailKind.Partner)
         End Get
     End Property
     'Send Bestellmail intern
     Public ReadOnly Property SendBscMail As Boolean
         Get
-            Return SendB(MailKind.BSC)
+            Return SendBestellmail(MailKind.BSC)
         End Get
     End Property
     'Send Kundenbestätigungsmail
     Public ReadOnly Property SendKundenmail As Boolean
         Get
-            Return SendB(MailKind.Kunde)
+            Return SendBestellmail(MailKind.Kunde)
         End Get
     End Property
 
@@ -184,7 +184,7 @@ Partial Public Class Bestellmailsenden
     ''' BSC send failure shows a message box; Kunde and Partner failures are only logged by
     ''' SendMail.
     ''' </summary>
-    Private Function SendB(ByVal Mailtyp As MailKind) As Boolean
+    Private Function SendBestellmail(ByVal Mailtyp As MailKind) As Boolean
         'Mailinhalt laden
         If MailinhaltLaden() Then
             If SMTPini() Then
@@ -300,7 +300,6 @@ Partial Public Class Bestellmailsenden
         End Try
     End Function   'Mail versenden
     Private Function GetMailinhalt(ByVal Mailtyp As MailKind, ByVal Inhalt As TemplatePart) As String
-        Dim tmpPfad As String = String.Empty
         ' Set before the template is read, because DateiLesen, PlatzhalterErsetzen and
         ' Platzhalterwert all run inside this call and read the flag. Values are then
         ' HTML-encoded only in the HTML part. For example, a Firma of "A & B" becomes "A &amp;
@@ -341,7 +340,7 @@ Partial Public Class Bestellmailsenden
                 End Select
         End Select
         ' This is reached only if no case matched, and it yields an empty string.
-        Return tmpPfad
+        Return String.Empty
     End Function
     Private Function DateiLesen(ByVal Pfad As String) As String
         Dim Inhalt As String = String.Empty
@@ -354,7 +353,6 @@ Partial Public Class Bestellmailsenden
             Dim InhFil As New StreamReader(FStream, System.Text.Encoding.Default, True)
             Try
                 InhFil.BaseStream.Seek(0, SeekOrigin.Begin)
-                Dim tmpItem(1) As String
                 ' ReadToEnd consumes the whole stream, so the loop body runs at most once. An
                 ' empty file leaves Inhalt empty.
                 While InhFil.Peek() > -1
@@ -464,22 +462,22 @@ Partial Public Class Bestellmailsenden
         If Not LokalerDateiPfad.EndsWith("\") Then
             LokalerDateiPfad = LokalerDateiPfad & "\"
         End If
-        BeginDownlaod(HttpDateiPfad & TemplateFile.SmtpEinstellungen.ToString & ".txt", LokalerDateiPfad & TemplateFile.SmtpEinstellungen.ToString & ".txt")
-        BeginDownlaod(HttpDateiPfad & TemplateFile.BscHTML.ToString & ".txt", LokalerDateiPfad & TemplateFile.BscHTML.ToString & ".txt")
-        BeginDownlaod(HttpDateiPfad & TemplateFile.BscText.ToString & ".txt", LokalerDateiPfad & TemplateFile.BscText.ToString & ".txt")
-        BeginDownlaod(HttpDateiPfad & TemplateFile.BscBetreff.ToString & ".txt", LokalerDateiPfad & TemplateFile.BscBetreff.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.SmtpEinstellungen.ToString & ".txt", LokalerDateiPfad & TemplateFile.SmtpEinstellungen.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.BscHTML.ToString & ".txt", LokalerDateiPfad & TemplateFile.BscHTML.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.BscText.ToString & ".txt", LokalerDateiPfad & TemplateFile.BscText.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.BscBetreff.ToString & ".txt", LokalerDateiPfad & TemplateFile.BscBetreff.ToString & ".txt")
 
-        BeginDownlaod(HttpDateiPfad & TemplateFile.KundenHTML.ToString & ".txt", LokalerDateiPfad & TemplateFile.KundenHTML.ToString & ".txt")
-        BeginDownlaod(HttpDateiPfad & TemplateFile.KundenText.ToString & ".txt", LokalerDateiPfad & TemplateFile.KundenText.ToString & ".txt")
-        BeginDownlaod(HttpDateiPfad & TemplateFile.KundenBetreff.ToString & ".txt", LokalerDateiPfad & TemplateFile.KundenBetreff.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.KundenHTML.ToString & ".txt", LokalerDateiPfad & TemplateFile.KundenHTML.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.KundenText.ToString & ".txt", LokalerDateiPfad & TemplateFile.KundenText.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.KundenBetreff.ToString & ".txt", LokalerDateiPfad & TemplateFile.KundenBetreff.ToString & ".txt")
 
-        BeginDownlaod(HttpDateiPfad & TemplateFile.PartnerHTML.ToString & ".txt", LokalerDateiPfad & TemplateFile.PartnerHTML.ToString & ".txt")
-        BeginDownlaod(HttpDateiPfad & TemplateFile.PartnerText.ToString & ".txt", LokalerDateiPfad & TemplateFile.PartnerText.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.PartnerHTML.ToString & ".txt", LokalerDateiPfad & TemplateFile.PartnerHTML.ToString & ".txt")
+        DateiHerunterladen(HttpDateiPfad & TemplateFile.PartnerText.ToString & ".txt", LokalerDateiPfad & TemplateFile.PartnerText.ToString & ".txt")
         ' Only the result for PartnerBetreff is returned. The other files are checked for
         ' existence by MailinhaltLaden before any send.
-        Return BeginDownlaod(HttpDateiPfad & TemplateFile.PartnerBetreff.ToString & ".txt", LokalerDateiPfad & TemplateFile.PartnerBetreff.ToString & ".txt")
+        Return DateiHerunterladen(HttpDateiPfad & TemplateFile.PartnerBetreff.ToString & ".txt", LokalerDateiPfad & TemplateFile.PartnerBetreff.ToString & ".txt")
     End Function
-    Private Function BeginDownlaod(ByVal HttpDateiPfad As String, ByVal tmpLokalerPfad As String) As Boolean
+    Private Function DateiHerunterladen(ByVal HttpDateiPfad As String, ByVal tmpLokalerPfad As String) As Boolean
         ' Lokale Datei löschen
         If System.IO.File.Exists(tmpLokalerPfad) Then
             ' The old local copy is deleted first, so the later File.Exists checks cannot pick
