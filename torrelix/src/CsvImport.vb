@@ -372,9 +372,9 @@ Partial Public Class CsvImport
                 Me.lvImport.Items.Clear()
 
                 'Teilt die String nach Bearbeitung (Aufteilung)
-                Dim itmes() As String = strZeile.Split(Me.Trennzeichen)
+                Dim felder() As String = strZeile.Split(Me.Trennzeichen)
 
-                For Each itm In itmes
+                For Each itm In felder
 
                     Me.lvImport.Items.Add(itm)
                 Next

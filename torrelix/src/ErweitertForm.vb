@@ -309,7 +309,7 @@ Public Class ErweitertForm
             ' carry the padding and the ID, so the entry is found by pattern.
             LadeTextbausteine()
             For Each value In cmbTextbausteine.Items
-                If value Like ant.baustein & New String(CChar(" "), 150) & "|*" Then
+                If value Like ant.baustein & New String(" "c, 150) & "|*" Then
                     cmbTextbausteine.SelectedItem = value
                 End If
             Next
@@ -326,7 +326,7 @@ Public Class ErweitertForm
     Private Sub btTBLoeschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btTBLoeschen.Click
         ' The display name is the part before the 150-space padding, the same layout that
         ' Textbausteinladen relies on.
-        If MessageBox.Show("Soll der Textbaustein " & cmbTextbausteine.SelectedItem.Split(New String(CChar(" "), 150))(0) & " gelöscht werden?", cmbTextbausteine.SelectedItem.Split(New String(CChar(" "), 150))(0) & "Textbaustein löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
+        If MessageBox.Show("Soll der Textbaustein " & cmbTextbausteine.SelectedItem.Split(New String(" "c, 150))(0) & " gelöscht werden?", cmbTextbausteine.SelectedItem.Split(New String(" "c, 150))(0) & "Textbaustein löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
             Dim tb As New Textbaustein(_ini.XmlPath, _ini.LogPfad)
             If Not tb.Loeschen(cmbTextbausteine.SelectedItem.Split("|")(1)) Then
                 MessageBox.Show("Löschen war nicht erfolgreich." & vbNewLine & "Prüfen der XML Datei und Log notwendig.", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -91,7 +91,7 @@ Public Class IniPartner
             Try
                 Directory.CreateDirectory(ordner)
             Catch ex As Exception
-                tools.Logger.Logschreiben("" & ex.ToString)
+                tools.Logger.Logschreiben(ex.ToString)
                 Return False
             End Try
         End If
@@ -101,15 +101,15 @@ Public Class IniPartner
                 Using sw As New StreamWriter(datei)
                     ' Writes the section name and the four key names, one per line, without
                     ' values.
-                    sw.WriteLine("" & iniEnum.iniPartnerHeader.PARTNER.ToString & "")
-                    sw.WriteLine(iniEnum.iniPartnerKey.FIRMA.ToString & "")
-                    sw.WriteLine(iniEnum.iniPartnerKey.MAIL.ToString & "")
-                    sw.WriteLine(iniEnum.iniPartnerKey.www.ToString & "")
-                    sw.WriteLine(iniEnum.iniPartnerKey.ORDERMAIL.ToString & "")
+                    sw.WriteLine(iniEnum.iniPartnerHeader.PARTNER.ToString)
+                    sw.WriteLine(iniEnum.iniPartnerKey.FIRMA.ToString)
+                    sw.WriteLine(iniEnum.iniPartnerKey.MAIL.ToString)
+                    sw.WriteLine(iniEnum.iniPartnerKey.www.ToString)
+                    sw.WriteLine(iniEnum.iniPartnerKey.ORDERMAIL.ToString)
                 End Using
                 Return True
             Catch ex As Exception
-                tools.Logger.Logschreiben("" & ex.ToString)
+                tools.Logger.Logschreiben(ex.ToString)
                 Return False
             End Try
         Else

@@ -86,7 +86,7 @@ Public Class ListenBearbeiten
 
     Private Sub ListeLoeschen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLoeschen.Click
         Dim sl As New SQLiteArbeit(Me.m_ini.DateiPfad, Me.m_ini.LogPfad)
-        If MessageBox.Show("Soll die Liste : '" & cmbListen.SelectedItem & "" & Chr(13) & Chr(13) & "wirklich gelöscht werden ?" & cmbListen.SelectedItem & "", "Achtung Datenverlust" & cmbListen.SelectedItem & "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show("Soll die Liste : '" & cmbListen.SelectedItem & vbCr & vbCr & "wirklich gelöscht werden ?" & cmbListen.SelectedItem, "Achtung Datenverlust" & cmbListen.SelectedItem, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
             ' Runs only after Yes; the list is refilled afterwards.
             sl.TabelleLoeschen(cmbListen.SelectedItem)
             Me.CbFuellen()

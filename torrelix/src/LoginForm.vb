@@ -185,16 +185,16 @@ Public Class LoginForm
             Dim mSms As New TorreLix.Send2.Sms
 
             If ergStr.StartsWith("5642") Then
-                MessageBox.Show("Vielen Dank für Ihre Testregistrierung.  " & Chr(13) & Chr(10) & _
+                MessageBox.Show("Vielen Dank für Ihre Testregistrierung.  " & vbCrLf & _
                 "Wir schicken Ihnen nach einer Prüfung Ihrer Daten einen Freischaltcode an Ihre E-Mail " & _
-                 Chr(13) & Chr(10) & "'" & txtEmail.Text & "' " & _
-          "              zu.  " & Chr(13) & Chr(10) & _
-          "               " & Chr(13) & Chr(10) & _
-          "Bitte bewahren Sie Ihre E-Mail an '" & txtEmail.Text & "' auf, da Sie den Freischaltcode für eine erstmalige Anmeldung" & Chr(13) & Chr(10) & _
+                 vbCrLf & "'" & txtEmail.Text & "' " & _
+          "              zu.  " & vbCrLf & _
+          "               " & vbCrLf & _
+          "Bitte bewahren Sie Ihre E-Mail an '" & txtEmail.Text & "' auf, da Sie den Freischaltcode für eine erstmalige Anmeldung" & vbCrLf & _
           "               benötigen. Bei Fragen wenden Sie sich an support@produkt-seite.example", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Else
-                MessageBox.Show(mSms.FehlerKlarTextzurueckgeben(Integer.Parse(ergArr(0))) & ":" & Chr(13) & _
-                                Chr(13) & Chr(10) & "Support: support@produkt-seite.example", _
+                MessageBox.Show(mSms.FehlerKlarTextzurueckgeben(Integer.Parse(ergArr(0))) & ":" & vbCr & _
+                                vbCrLf & "Support: support@produkt-seite.example", _
                                 "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End If
         End If
@@ -270,7 +270,7 @@ Public Class LoginForm
         mLoginIni = New IniSettings(oIniPath, mOrdDat)
         mIni = New IniPartner(oIniP, mOrdDat)
 
-        lblBuild.Text = "Version " & Application.ProductVersion.ToString() & "."
+        lblBuild.Text = "Version " & Application.ProductVersion & "."
         cmbLand.SelectedIndex = 0
         Me.Enabled = True
 
