@@ -448,7 +448,7 @@ Public Class MainForm
         If e.KeyCode = Keys.F5 Then LoadEmpfaenger()
     End Sub
 
-#Region "Variable mit ToolstrimMenüitem einfügen"
+#Region "Variable mit ToolStripMenuItem einfügen"
     'Variable an der CursorPosition mittels Strg+Enter einfügen
     Private Sub tscbVariablen_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscbVariablen.KeyDown
 
@@ -807,7 +807,7 @@ Public Class MainForm
 
 #End Region
 
-#Region "Neue Regex"
+#Region "Rufnummer prüfen"
     ''' <summary>
     ''' An empty result means the number was rejected. Both send branches check for this and log the
     ''' original text instead of sending.
